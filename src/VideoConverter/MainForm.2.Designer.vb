@@ -1,0 +1,8 @@
+Namespace VideoConverter
+    Partial Class MainForm
+        Inherits System.Windows.Forms.Form
+
+
+
+    End Class
+End Namespace

@@ -1,0 +1,213 @@
+Imports System.Threading
+
+Namespace VideoConverter
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Public Class MainForm
+    Inherits System.Windows.Forms.Form
+
+    'Required by the Windows Form Designer
+
+    ''' <summary>
+    ''' Friend WithEvents lets handlers in other parts of this partial class bind to these controls
+    ''' with Handles clauses.
+    ''' </summary>
+    Friend WithEvents _scanDirectoryMenuItem As System.Windows.Forms.ToolStripMenuItem
+  Friend WithEvents _toolStrip As System.Windows.Forms.ToolStrip
+  Friend WithEvents _clearButton As System.Windows.Forms.ToolStripButton
+  Friend WithEvents _multipleButton As System.Windows.Forms.ToolStripButton
+  Friend WithEvents _cancelButton As System.Windows.Forms.ToolStripButton
+  Friend WithEvents _statusStrip As System.Windows.Forms.StatusStrip
+  Friend WithEvents _dropDownButton As System.Windows.Forms.ToolStripDropDownButton
+  Friend WithEvents _translateItMenuItem As System.Windows.Forms.ToolStripMenuItem
+  Friend WithEvents _separatorFive As System.Windows.Forms.ToolStripSeparator
+  Friend WithEvents _statusLabelFive As System.Windows.Forms.ToolStripStatusLabel
+  Friend WithEvents _statusLabelOne As System.Windows.Forms.ToolStripStatusLabel
+  Friend WithEvents _statusLabelTwo As System.Windows.Forms.ToolStripStatusLabel
+  Friend WithEvents _tableLayoutPanelOne As System.Windows.Forms.TableLayoutPanel
+  Friend WithEvents _fileListView As System.Windows.Forms.ListView
+  Friend WithEvents _columnHeaderOne As System.Windows.Forms.ColumnHeader
+  Friend WithEvents _columnHeaderSix As System.Windows.Forms.ColumnHeader
+  Friend WithEvents _columnHeaderSeven As System.Windows.Forms.ColumnHeader
+  Friend WithEvents _columnHeaderTwo As System.Windows.Forms.ColumnHeader
+  Friend WithEvents _columnHeaderEight As System.Windows.Forms.ColumnHeader
+  Friend WithEvents _imageListThree As System.Windows.Forms.ImageList
+  Friend WithEvents _openFileDialog As System.Windows.Forms.OpenFileDialog
+  Friend WithEvents _folderBrowserDialog As System.Windows.Forms.FolderBrowserDialog
+  Friend WithEvents _contextMenuStrip As System.Windows.Forms.ContextMenuStrip
+  Friend WithEvents _cancelMenuItem As System.Windows.Forms.ToolStripMenuItem
+  Friend WithEvents _separatorSix As System.Windows.Forms.ToolStripSeparator
+  Friend WithEvents _showFfmpegLogMenuItem As System.Windows.Forms.ToolStripMenuItem
+  Friend WithEvents _imageListOne As System.Windows.Forms.ImageList
+  Friend WithEvents _tableLayoutPanelTwo As System.Windows.Forms.TableLayoutPanel
+  Friend WithEvents _tableLayoutPanelThree As System.Windows.Forms.TableLayoutPanel
+  Friend WithEvents _tableLayoutPanelFour As System.Windows.Forms.TableLayoutPanel
+  Friend WithEvents _labelThree As System.Windows.Forms.Label
+  Friend WithEvents _pathTextBox As System.Windows.Forms.TextBox
+  Friend WithEvents _buttonFour As System.Windows.Forms.Button
+  Friend WithEvents _buttonSix As System.Windows.Forms.Button
+  Friend WithEvents _tableLayoutPanelFive As System.Windows.Forms.TableLayoutPanel
+  Friend WithEvents _labelOne As System.Windows.Forms.Label
+  Friend WithEvents _formatComboBox As System.Windows.Forms.ComboBox
+  Friend WithEvents _buttonThree As System.Windows.Forms.Button
+  Friend WithEvents _directoryCheckBox As System.Windows.Forms.CheckBox
+  Friend WithEvents _panelOne As System.Windows.Forms.Panel
+  Friend WithEvents _pictureBoxTwo As System.Windows.Forms.PictureBox
+  Friend WithEvents _labelTwo As System.Windows.Forms.Label
+  Friend WithEvents _tableLayoutPanelSix As System.Windows.Forms.TableLayoutPanel
+  Friend WithEvents _panelTwo As System.Windows.Forms.Panel
+  Friend WithEvents _iconPictureBox As System.Windows.Forms.PictureBox
+  Friend WithEvents _labelFour As System.Windows.Forms.Label
+  Friend WithEvents _pictureBoxOne As System.Windows.Forms.PictureBox
+  Friend WithEvents _containerPanel As System.Windows.Forms.Panel
+  Friend WithEvents _convertLayoutPanel As System.Windows.Forms.TableLayoutPanel
+  Friend WithEvents _previewCheckBox As System.Windows.Forms.CheckBox
+  Friend WithEvents _timeLeftLabel As System.Windows.Forms.Label
+    Friend WithEvents _columnHeaderThree As System.Windows.Forms.ColumnHeader
+    Friend WithEvents _columnHeaderFour As System.Windows.Forms.ColumnHeader
+    Friend WithEvents _toolStripButtonOne As System.Windows.Forms.ToolStripButton
+    Friend WithEvents _presetMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _iPodMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _iPod320x240MenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _iPod320x240MediumMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _iPod320x240LowMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _iPodSeparatorOne As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents _iPod640x320MenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _iPod640x480MediumMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _iPod640x480LowMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _iPodSeparatorTwo As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents _iPodTouchMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _iPhoneMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _iPhone320x240MenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _iPhone480x320MenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _iPhone640x480MenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _iPadMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _iPad640x480HighMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _iPad640x480MediumMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _iPad640x480LowMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _sonyPspPs3MenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _ps31920x1080MenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _ps31280x720MenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _psSeparator As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents _psp368x208XvidHighMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _psp720x480HighMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _psp480x272MenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _psp368x208MenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _xboxMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _xbox360MenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _xbox360Hd720MenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _hdVideoMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _hdAvi1080MenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _hdAvc1080MenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _hdMpeg2Of1080MenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _hdMpeg4Of1080MenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _hdWmv1080MenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _hdSeparator As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents _internetVideoMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _flvLowMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _flvMediumMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _flvHighMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _internetSeparator As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents _formatSeparator As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents _profileSeparator As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents _customMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _addButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents _highDefinition720pMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _hdAvc720MenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _hdAvi720MenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _hdMpeg2Of720MenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _hdMpeg4Of720MenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _hsWmv720MenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _androidMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _lowProfileMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _mediumProfileMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _profileSeparatorOne As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents _highProfileMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _separatorOne As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents _separatorTwo As System.Windows.Forms.ToolStripSeparator
+
+  ''' <summary>
+  ''' A Windows Forms Timer raises Tick on the UI thread, so its handler can use controls directly
+  ''' without Invoke.
+  ''' </summary>
+  Friend WithEvents _actionTimer As System.Windows.Forms.Timer
+
+  Friend WithEvents _durationPicker As DurationPicker
+  Friend WithEvents _durationControl As DurationControl
+  Friend WithEvents _audioPicker As AudioPicker
+  ''' <summary>
+  ''' The array starts as Nothing. It has to be allocated and sized before any element is read or
+  ''' assigned.
+  ''' </summary>
+  Private ItemProgressBars() As ColorProgressBar
+
+  ''' <summary>
+  ''' Color.FromArgb takes alpha first, so these three colours are partly transparent. An alpha of
+  ''' 110 is about 43% opaque and 120 is about 47% (for example 120 / 255 ≈ 0.47). IdleColor is pure
+  ''' red at that alpha.
+  ''' </summary>
+  Private ActiveColor As Color = Color.FromArgb(110, 60, 102, 141)
+  Private DoneColor As Color = Color.FromArgb(120, 82, 114, 37)
+  Private IdleColor As Color = Color.FromArgb(120, 255, 0, 0)
+
+  ''' <summary>
+  ''' Controls belong to the UI thread. Code running on these threads must marshal any control
+  ''' access through Invoke or BeginInvoke.
+  ''' </summary>
+  Private _converterThread As System.Threading.Thread
+  Private _scanThread As System.Threading.Thread
+  Private _previewThread As System.Threading.Thread
+
+  Private _dialogOpen As Boolean = False
+  Private _workerThread As System.Threading.Thread
+
+  Private _isBusy As Boolean
+#Region "declaration variable and structure"
+
+  ''' <summary>
+  ''' Because the field is WithEvents, any Handles clause on its events attaches when an instance is
+  ''' assigned. Assigning a new instance detaches those handlers from the old one, and assigning
+  ''' Nothing detaches them completely.
+  ''' </summary>
+  Friend WithEvents _converter As Converter
+  ''' <summary>
+  ''' This starts at 0, so the first item is used until the value is changed.
+  ''' </summary>
+  Private _currentIndex As Integer = 0
+  Private _autoAdvance As Boolean = False
+  Private _isScanning As Boolean = False
+  ''' <summary>
+  ''' This Hashtable is non-generic, so keys and values are typed as Object. Reading a key that is
+  ''' not present returns Nothing instead of throwing, so callers must check for Nothing before
+  ''' using the result.
+  ''' </summary>
+  Private _fileTable As Hashtable = New Hashtable
+
+#End Region
+
+    ''' <summary>
+    ''' InitializeComponent has to run before anything else in the constructor, because every
+    ''' control field is Nothing until it does.
+    ''' </summary>
+    Public Sub New()
+        InitializeComponent()
+    End Sub
+
+    ''' <summary>
+    ''' DebuggerNonUserCode makes the debugger step over this method by default.
+    ''' </summary>
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        ' The Finally makes sure the base form is disposed even if disposing the component
+        ' container throws.
+        Try
+            ' When disposing is False the call comes from the finalizer, so other managed objects
+            ' such as the container must not be touched.
+            If disposing AndAlso _components IsNot Nothing Then
+                _components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+End Class
+End Namespace
