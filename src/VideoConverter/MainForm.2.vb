@@ -12,7 +12,7 @@ Partial Public Class MainForm
     ''' defaults method in the Select below. Rows 0 to 14 get a video and audio summary, and rows 15
     ''' and 16 an audio-only one. Any higher index reads no settings and leaves the summary Nothing.
     ''' </summary>
-    Private Sub DrawListItem(ByVal sender As Object, ByVal e As System.Windows.Forms.DrawItemEventArgs)
+    Private Sub DrawListItem(ByVal sender As Object, ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles cbb_profile.DrawItem
 
         Try
 

@@ -8,15 +8,15 @@ Partial Public Class MainForm
     Friend WithEvents caracteristicas As ComboBox
     Friend WithEvents dialogoAbrir As OpenFileDialog
     Friend WithEvents lista As ListView
-    Friend WithEvents casetaTextoItem As TimeEditor
-    Friend WithEvents combo As FormatSelector
-    Friend WithEvents videoNext As VideoPreview
+    Friend WithEvents casetaTextoItem As New TimeEditor With {.Visible = False}
+    Friend WithEvents combo As New FormatSelector With {.Visible = False}
+    Friend WithEvents videoNext As New VideoPreview With {.Dock = DockStyle.Fill}
     Friend WithEvents labelEstado As Label
     Friend WithEvents labelTime As Label
     Friend WithEvents progreso As Panel
     Friend WithEvents hilo As Converter
 
-    Private Sub OnMeasureItem(ByVal sender As Object, ByVal e As System.Windows.Forms.MeasureItemEventArgs)
+    Private Sub OnMeasureItem(ByVal sender As Object, ByVal e As System.Windows.Forms.MeasureItemEventArgs) Handles cbb_profile.MeasureItem
 
         ' Any failure, such as an index with no image, leaves the default size for that item.
         Try
@@ -128,16 +128,16 @@ Partial Public Class MainForm
     'Purpose: Retrieves converter for given selected format.
     '*******************************************************************************************************************************
 
-    Public Sub retrieveFormat()
+    Public Sub retrieveFormat() Handles cbb_profile.SelectedIndexChanged
         If caracteristicas.Text = StringTable.GetString(880256016) Then
             caracteristicas.Text = StringTable.GetString(880256408)
         End If
 
-        EncodingProfile.formatSelected = caracteristicas.Text
+        EncodingProfile.ProfileName = caracteristicas.Text
         ' The uppercased text is matched, so each case must be in upper case. Text that matches no
         ' case leaves EncodingProfile as the last applied format, and the saved settings below
         ' still apply.
-        Select Case EncodingProfile.formatSelected.ToUpper
+        Select Case EncodingProfile.ProfileName.ToUpper
             Case StringTable.GetString(880258036)
                 EncodingProfile.ApplyFormat01()
             Case StringTable.GetString(880257676)
@@ -190,19 +190,19 @@ Partial Public Class MainForm
 
         ' Saved values only override what the ApplyFormat call above has just set, so the Select
         ' Case must stay first. An empty string means nothing was saved for that key.
-        If setting1 <> String.Empty Then EncodingProfile.Option1 = setting1
-        If setting6 <> String.Empty Then EncodingProfile.Option2 = setting6
-        ' The keys do not map to options in numeric order: setting6 feeds Option2 and setting2
-        ' feeds Option3, so match each key, not its position.
-        If setting2 <> String.Empty Then EncodingProfile.Option3 = setting2
-        If setting3 <> String.Empty Then EncodingProfile.Option4 = setting3
-        If setting4 <> String.Empty Then EncodingProfile.Option5 = setting4
-        If setting7 <> String.Empty Then EncodingProfile.Option6 = setting7
-        If setting8 <> String.Empty Then EncodingProfile.Option7 = setting8
+        If setting1 <> String.Empty Then EncodingProfile.Container = setting1
+        If setting6 <> String.Empty Then EncodingProfile.VideoCodec = setting6
+        ' The keys do not map to fields in numeric order: setting6 feeds VideoCodec and setting2
+        ' feeds FrameSize, so match each key, not its position.
+        If setting2 <> String.Empty Then EncodingProfile.FrameSize = setting2
+        If setting3 <> String.Empty Then EncodingProfile.AspectRatio = setting3
+        If setting4 <> String.Empty Then EncodingProfile.FrameRate = setting4
+        If setting7 <> String.Empty Then EncodingProfile.AudioCodec = setting7
+        If setting8 <> String.Empty Then EncodingProfile.AudioChannels = setting8
         ' Val reads only the leading number, so "12abc" gives 12 and text without a number gives
         ' 0.
-        If setting5 <> String.Empty Then EncodingProfile.NumberOption1 = Val(setting5)
-        If setting9 <> String.Empty Then EncodingProfile.NumberOption2 = Val(setting9)
+        If setting5 <> String.Empty Then EncodingProfile.VideoBitrate = Val(setting5)
+        If setting9 <> String.Empty Then EncodingProfile.AudioBitrate = Val(setting9)
 
         ' The uppercased format is saved under a fixed key after its settings are applied.
         MessageHelper.registerConfigData(StringTable.GetString(880257944), StringTable.GetString(880258023), caracteristicas.Text.ToUpper)
@@ -257,11 +257,11 @@ Partial Public Class MainForm
     Private Sub OnNoOpClick(ByVal sender As Object, ByVal e As System.EventArgs)
     End Sub
 
-    Private Sub OnColumnWidthChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnWidthChangedEventArgs)
+    Private Sub OnColumnWidthChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnWidthChangedEventArgs) Handles lsv_files.ColumnWidthChanged
         cierra_caseta()
     End Sub
 
-    Private Sub OnListDragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs)
+    Private Sub OnListDragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles lsv_files.DragDrop
         ' Drops are ignored while a conversion is running.
         If _isScanning Then Return
         Dim files As String() = e.Data.GetData(DataFormats.FileDrop)
@@ -280,7 +280,7 @@ Partial Public Class MainForm
         End If
     End Sub
 
-    Private Sub OnListDragEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs)
+    Private Sub OnListDragEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles lsv_files.DragEnter
         If _isScanning Then Return
         If e.Data.GetDataPresent(DataFormats.FileDrop) Then
             ' Only file drops are accepted, and only as a copy.
@@ -290,7 +290,7 @@ Partial Public Class MainForm
         End If
     End Sub
 
-    Private Sub OnListKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub OnListKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles lsv_files.KeyDown
         If _isScanning Then Return
         ' Comparison binds tighter than And, so this is Ctrl held together with the A key.
         If e.Control And e.KeyCode = Keys.A Then
@@ -307,13 +307,13 @@ Partial Public Class MainForm
     End Sub
 
 #Region "funciones combo-text box"
-    Private Sub OnOverlayMouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub OnOverlayMouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles panel_image.MouseDown
         If Not Me.casetaTextoItem.Visible Then Return
         Me.casetaTextoItem.actualiza()
         Me.casetaTextoItem.Visible = False
     End Sub
 
-    Private Sub OnListMouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub OnListMouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lsv_files.MouseUp
         If _isScanning Then Return
         Dim subIndex As Integer
         Dim hit As ListViewHitTestInfo = Me.lista.HitTest(e.X, e.Y)
@@ -383,7 +383,7 @@ Partial Public Class MainForm
     ''' <summary>
     ''' Each visible editor gets actualiza before it is hidden.
     ''' </summary>
-    Private Sub OnListMouseDownHideEditors(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub OnListMouseDownHideEditors(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lsv_files.MouseDown
         If Me.casetaTextoItem.Visible Then
             Me.casetaTextoItem.actualiza()
             Me.casetaTextoItem.Visible = False
@@ -394,7 +394,7 @@ Partial Public Class MainForm
         End If
     End Sub
 
-    Private Sub OnTimeEditorMouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub OnTimeEditorMouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles casetaTextoItem.MouseDown
         If Me.combo.Visible Then
             Me.combo.actualiza()
             Me.combo.Visible = False
@@ -402,13 +402,13 @@ Partial Public Class MainForm
     End Sub
 
 
-    Private Sub OnPanelMouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub OnPanelMouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles panel_top.MouseDown, panel_bottom.MouseDown, tlp_profile.MouseDown, tlp_misc.MouseDown
         cierra_caseta()
     End Sub
 
 #End Region
 
-    Private Sub OnListResize(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnListResize(ByVal sender As Object, ByVal e As System.EventArgs) Handles lsv_files.Resize
         ' An error, such as a missing column, is skipped, and cierra_caseta still runs.
         On Error Resume Next
 
@@ -418,7 +418,7 @@ Partial Public Class MainForm
         cierra_caseta()
     End Sub
 
-    Private Sub OnPlayClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnPlayClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItem08.Click
         If _isScanning Then Return
         cierra_caseta()
         CType(FileQueue.videoPlayer, VideoShowerLib.Ivideo).blankScreen()
@@ -492,7 +492,7 @@ Partial Public Class MainForm
         hilo.caso()
     End Sub
 
-    Private Sub UpdateProgress()
+    Private Sub UpdateProgress() Handles hilo.ProgressChanged
         ' A failure partway through skips only the remaining statements, and the update is
         ' attempted again on the next call.
         On Error Resume Next
@@ -522,7 +522,7 @@ Partial Public Class MainForm
         Me.progreso.BackgroundImage = img
     End Sub
 
-    Private Sub ShowProgress()
+    Private Sub ShowProgress() Handles hilo.Started
         _isScanning = True
         Me.progreso.Visible = True
         Me.ItemProgressBars(_currentIndex + 1).BarColor(ActiveColor)
@@ -530,7 +530,7 @@ Partial Public Class MainForm
         Application.DoEvents()
     End Sub
 
-    Private Sub OnProgressStep()
+    Private Sub OnProgressStep() Handles hilo.Completed
         CompleteCurrentItem()
     End Sub
 

@@ -12,30 +12,29 @@ Partial Public Class MainForm
     ''' </summary>
     Private Sub SetControlsEnabled(ByVal enabled As Boolean)
         ToolButton1.Enabled = enabled
-        ToolButton2.Enabled = enabled
-        ToolButton3.Enabled = enabled
+        btn_showlog.Enabled = enabled
+        btn_preference.Enabled = enabled
         Separator1.Enabled = Not enabled
         FormatComboBox.Enabled = enabled
-        ToolButton4.Enabled = enabled
-        ToolButton5.Enabled = enabled
+        btn_adv.Enabled = enabled
+        lsvm_remove.Enabled = enabled
         MenuItem01.Enabled = enabled
     End Sub
 
     ''' <summary>
-    ''' The current item is completed only while the task is still busy, and before Abort, so it
-    ''' runs against a task that is still running. The flag is set before Abort so anything
-    ''' triggered by the abort already sees it. Any exception here is swallowed, so a stop click
-    ''' never shows an error.
+    ''' The flag is set first, so completing the current item while the task is still busy stops
+    ''' the queue there instead of starting the next row, and anything triggered by the abort
+    ''' already sees it. Any exception here is swallowed, so a stop click never shows an error.
     ''' </summary>
-    Private Sub OnStopClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnStopClick(ByVal sender As Object, ByVal e As EventArgs) Handles btn_stop.Click, MenuItem07.Click, lsvm_stop.Click
         Try
             ' Without a current task the click does nothing and the flag keeps its value.
-            If CurrentTask IsNot Nothing Then
-                If CurrentTask.IsBusy = True Then
+            If hilo IsNot Nothing Then
+                _autoAdvance = True
+                If hilo.IsBusy = True Then
                     CompleteCurrentItem()
                 End If
-                _autoAdvance = True
-                CurrentTask.Abort()
+                hilo.Abort()
             End If
         Catch ex As Exception
         End Try
@@ -77,24 +76,24 @@ Partial Public Class MainForm
         FileListView.Items.Clear()
         FileListView.CheckBoxes = False
         AppState.Video.blankScreen()
-        InfoLabel.Text = ResourceStrings.Texts(18)
-        DetailsLabel.Text = ResourceStrings.Texts(21) + StringTable.GetString(880257179)
+        lb_jobprogress.Text = ResourceStrings.Texts(18)
+        lb_duration.Text = ResourceStrings.Texts(21) + StringTable.GetString(880257179)
         Dim preview As System.Drawing.Bitmap = ImageResources.GetBitmap08()
-        MenuItem03.BackgroundImage = preview
+        tlp_target.BackgroundImage = preview
         ' With no item, the slider gets a fixed span of 0 to 100. SeekSelectedItem passes the same
         ' three arguments as start, end and the value stored in the end column's Tag.
         RangeSlider.Reset(True)
         RangeSlider.SetRange(0, 100, 100)
-        If PreviewPanel.Visible = True Then
-            PreviewPanel.Visible = False
+        If tlp_target.Visible = True Then
+            tlp_target.Visible = False
         End If
     End Sub
 
-    Private Sub OnStartClick(ByVal sender As Object, ByVal e As EventArgs)
-        StartConversion()
+    Private Sub OnStartClick(ByVal sender As Object, ByVal e As EventArgs) Handles ToolButton1.Click, MenuItem06.Click
+        StartPlayback(sender, e)
     End Sub
 
-    Private Sub OnOpenInfoClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnOpenInfoClick(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem09.Click
         ' The text is copied at the moment of the click, so later changes to InfoText do not reach
         ' an open window until it is shown again. Setting SelectionStart to the text length puts
         ' the caret after the last character.
@@ -107,18 +106,18 @@ Partial Public Class MainForm
     ''' The choice is persisted as one of two fixed values. The folder text box and browse button
     ''' follow the check box, so the output folder can be edited only while SameFolder is off.
     ''' </summary>
-    Private Sub OnToggleOptionChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnToggleOptionChanged(ByVal sender As Object, ByVal e As EventArgs) Handles ckb_same_dir.CheckedChanged
         AppState.SameFolder = SameFolderCheckBox.Checked
         If AppState.SameFolder = True Then
             MessageHelper.WriteSetting(StringTable.GetString(880255448), StringTable.GetString(880255017), StringTable.GetString(880249054))
         Else
             MessageHelper.WriteSetting(StringTable.GetString(880255448), StringTable.GetString(880255017), StringTable.GetString(880254979))
         End If
-        OutputFolderTextBox.Enabled = Not SameFolderCheckBox.Checked
-        BrowseFolderButton.Enabled = Not SameFolderCheckBox.Checked
+        txb_filename.Enabled = Not SameFolderCheckBox.Checked
+        btn_browse_target.Enabled = Not SameFolderCheckBox.Checked
     End Sub
 
-    Private Sub OnBrowseFolderClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnBrowseFolderClick(ByVal sender As Object, ByVal e As EventArgs) Handles btn_browse_target.Click
         Try
             FolderBrowser.ShowDialog()
             ' Only a non-empty path changes the output folder; an empty one leaves the state, the
@@ -129,7 +128,7 @@ Partial Public Class MainForm
                 ' OutputFolder as it stands after this call.
                 Formatter.NormalizePath(AppState.OutputFolder)
                 MessageHelper.WriteSetting(StringTable.GetString(880257259), StringTable.GetString(880257272), AppState.OutputFolder)
-                OutputFolderTextBox.Text = AppState.OutputFolder
+                txb_filename.Text = AppState.OutputFolder
             End If
         Catch ex As Exception
         End Try
@@ -138,13 +137,13 @@ Partial Public Class MainForm
     ''' <summary>
     ''' Process.Start with a folder path opens that folder in the shell's file window.
     ''' </summary>
-    Private Sub OnOpenFolderClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnOpenFolderClick(ByVal sender As Object, ByVal e As EventArgs) Handles btn_target_dir.Click
         Process.Start(AppState.OutputFolder)
     End Sub
 
 #End Region
 
-    Private Sub OnShowSettingsClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnShowSettingsClick(ByVal sender As Object, ByVal e As EventArgs) Handles btn_preference.Click, btn_profile_option.Click
         AppContext.Forms.SettingsForm.Show()
     End Sub
 
@@ -152,8 +151,8 @@ Partial Public Class MainForm
     ''' <summary>
     ''' Kept only in AppState; unlike SameFolder, this option is not written to settings here.
     ''' </summary>
-    Private Sub OnOptionCheckedChanged(ByVal sender As Object, ByVal e As EventArgs)
-        AppState.OptionEnabled = OptionCheckBox.Checked
+    Private Sub OnOptionCheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles ckb_shutdown.CheckedChanged
+        AppState.OptionEnabled = ckb_shutdown.Checked
     End Sub
 
     ''' <summary>
@@ -162,7 +161,7 @@ Partial Public Class MainForm
     ''' slider. With no selection, SelectedItems(0) throws and the Catch turns the call into a
     ''' no-op.
     ''' </summary>
-    Private Sub SeekSelectedItem(ByVal position As Integer, ByVal marker As Integer)
+    Private Sub SeekSelectedItem(ByVal position As Integer, ByVal marker As Integer) Handles casetaTextoItem.TimeChanged
         Try
             If FileListView.SelectedItems(0) IsNot Nothing Then
                 ' The video is opened lazily from the row's ToolTipText the first time a position
@@ -191,7 +190,7 @@ Partial Public Class MainForm
     ''' Takes both positions but writes only the one chosen by marker; the other is ignored. Unlike
     ''' SeekSelectedItem, it leaves the range slider untouched.
     ''' </summary>
-    Private Sub SeekSelectedRange(ByVal startPosition As Integer, ByVal endPosition As Integer, ByVal marker As Integer)
+    Private Sub SeekSelectedRange(ByVal startPosition As Integer, ByVal endPosition As Integer, ByVal marker As Integer) Handles videoNext.RangeChanged
         Try
             If FileListView.SelectedItems(0) IsNot Nothing Then
                 If AppState.Video.isOpen = 0 Then
@@ -215,8 +214,8 @@ Partial Public Class MainForm
     ''' the write throws. The duration goes into column 4 as a plain integer string, not through
     ''' FormatTime like columns 2 and 3.
     ''' </summary>
-    Private Sub UpdateItemDuration(ByVal duration As Integer, ByVal index As Integer)
-        BusyIndicator.Visible = False
+    Private Sub UpdateItemDuration(ByVal duration As Integer, ByVal index As Integer) Handles combo.ChannelsChosen
+        combo.Visible = False
         FileListView.Items(index).SubItems(4).Text = duration.ToString()
     End Sub
 
@@ -224,7 +223,7 @@ Partial Public Class MainForm
     ''' The comparison is &gt;=, so with MaxFiles at 10 the dialog still opens at 9 rows and is
     ''' refused at 10. A MaxFiles of 0 refuses every add.
     ''' </summary>
-    Private Sub OnAddClickLimit(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnAddClickLimit(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem30.Click
         If FileListView.Items.Count >= AppState.MaxFiles Then
             MsgBox(ResourceStrings.Texts(30) + StringTable.GetString(880249723) + AppState.MaxFiles.ToString + StringTable.GetString(880249723) + ResourceStrings.Texts(31))
         Else
@@ -238,7 +237,7 @@ Partial Public Class MainForm
     ''' formatted with Str, which puts a leading space before a non-negative number and uses a
     ''' period as the decimal separator. Trim removes the space, so 9000 is written as "9000".
     ''' </summary>
-    Private Sub LogProfileSettings()
+    Private Sub LogProfileSettings() Handles stsm_d_save_profile.Click
         MessageHelper.WriteSetting(EncodingProfile.ProfileName.ToUpper() + StringTable.GetString(880257944), StringTable.GetString(880258046), EncodingProfile.Container)
         MessageHelper.WriteSetting(EncodingProfile.ProfileName.ToUpper() + StringTable.GetString(880257944), StringTable.GetString(880257999), EncodingProfile.FrameSize)
         MessageHelper.WriteSetting(EncodingProfile.ProfileName.ToUpper() + StringTable.GetString(880257944), StringTable.GetString(880258015), EncodingProfile.AspectRatio)
@@ -873,11 +872,11 @@ Partial Public Class MainForm
 
 #End Region
 
-    Private Sub OnShowLogClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnShowLogClick(ByVal sender As Object, ByVal e As EventArgs) Handles btn_showlog.Click
         AppContext.Forms.LogForm.Show()
     End Sub
 
-    Private Sub OnShowAboutClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnShowAboutClick(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem13.Click
         MsgBox(StringTable.GetString(880255872))
     End Sub
 
@@ -885,7 +884,7 @@ Partial Public Class MainForm
     ''' ListView raises no scroll event, so the timer polls the scroll position. The progress bars
     ''' are moved only when that position has changed since the last tick.
     ''' </summary>
-    Private Sub OnPollTimerTick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnPollTimerTick(ByVal sender As Object, ByVal e As EventArgs) Handles tm_ShutDown.Tick
         Dim info As New AppState.ScrollInfo
         Dim result As Integer
         ' GetScrollInfo requires cbSize to hold the structure's size, so it is taken from the

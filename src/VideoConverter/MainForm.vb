@@ -131,9 +131,22 @@ Partial Public Class MainForm
   ''' </summary>
   Friend WithEvents _actionTimer As System.Windows.Forms.Timer
 
-  Friend WithEvents _durationPicker As DurationPicker
-  Friend WithEvents _durationControl As DurationControl
-  Friend WithEvents _audioPicker As AudioPicker
+  Friend WithEvents _durationPicker As TimeEditor
+  Friend WithEvents _durationControl As VideoPreview
+  Friend WithEvents _audioPicker As FormatSelector
+
+  ''' <summary>
+  ''' Other names the form's parts give the designer's controls and the editors; New() points
+  ''' each at the one control it stands for.
+  ''' </summary>
+  Friend ListView1 As ListView
+  Private FileListView As ListView
+  Private ListBox1 As ComboBox
+  Private FormatComboBox As ComboBox
+  Private ImageList2 As ImageList
+  Private FolderBrowser As FolderBrowserDialog
+  Private SameFolderCheckBox As CheckBox
+  Private RangeSlider As VideoPreview
   ''' <summary>
   ''' The array starts as Nothing. It has to be allocated and sized before any element is read or
   ''' assigned.
@@ -190,6 +203,94 @@ Partial Public Class MainForm
     ''' </summary>
     Public Sub New()
         InitializeComponent()
+        lista = lsv_files
+        FileListView = lsv_files
+        ListView1 = lsv_files
+        caracteristicas = cbb_profile
+        ListBox1 = cbb_profile
+        FormatComboBox = cbb_profile
+        icons = img_main
+        ImageList2 = img_main
+        dialogoAbrir = dlg_loadvid
+        FolderBrowser = dlg_output
+        labelEstado = lb_jobprogress
+        labelTime = lb_duration
+        progreso = tlp_target
+        SameFolderCheckBox = ckb_same_dir
+        panel_middle.Controls.Add(videoNext)
+        RangeSlider = videoNext
+    End Sub
+
+    ''' <summary>
+    ''' Fills the profile list and restores the saved output folder, same-folder choice and last
+    ''' profile.
+    ''' </summary>
+    Private Sub MainForm_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
+        ReDim ItemProgressBars(0)
+        AppState.OutputFolder = MessageHelper.es(StringTable.GetString(880257259), StringTable.GetString(880257272), Environment.GetFolderPath(Environment.SpecialFolder.Personal))
+        Formatter.NormalizePath(AppState.OutputFolder)
+        txb_filename.Text = AppState.OutputFolder
+        ckb_same_dir.Checked = MessageHelper.es(StringTable.GetString(880255448), StringTable.GetString(880255017), String.Empty) = StringTable.GetString(880249054)
+        Dim lastProfile As String = MessageHelper.es(StringTable.GetString(880257944), StringTable.GetString(880258023), String.Empty)
+        PopulateFormats()
+        FileQueue.formatIndex = Math.Max(cbb_profile.FindStringExact(lastProfile), 0)
+        cbb_profile.SelectedIndex = FileQueue.formatIndex
+    End Sub
+
+    ''' <summary>
+    ''' Hides both cell editors.
+    ''' </summary>
+    Friend Sub cierra_caseta()
+        casetaTextoItem.Visible = False
+        combo.Visible = False
+    End Sub
+
+    ''' <summary>
+    ''' Removes the selected rows with their progress bars.
+    ''' </summary>
+    Friend Sub elimina_item_lista() Handles MenuItem05.Click, lsvm_remove.Click
+        For index As Integer = lsv_files.Items.Count - 1 To 0 Step -1
+            If lsv_files.Items(index).Selected Then
+                ItemProgressBars(index + 1).Dispose()
+                Dim bars As New List(Of ColorProgressBar)(ItemProgressBars)
+                bars.RemoveAt(index + 1)
+                ItemProgressBars = bars.ToArray()
+                lsv_files.Items.RemoveAt(index)
+            End If
+        Next
+        RepositionProgressBars()
+    End Sub
+
+    ''' <summary>
+    ''' Puts a progress bar on the given column of row index; the bar for row i is kept at i + 1.
+    ''' </summary>
+    Friend Sub ListView_AddProgressBar(ByVal list As ListView, ByVal index As Integer, ByVal column As Integer, ByVal subtitles As Boolean)
+        ReDim Preserve ItemProgressBars(index + 1)
+        ItemProgressBars(index + 1) = New ColorProgressBar With {.Parent = list, .Tag = column, .PbColor = ActiveColor}
+        ItemProgressBars(index + 1).BringToFront()
+        RepositionProgressBars()
+    End Sub
+
+    ''' <summary>
+    ''' Lays each row's bar over its cell, hides the bars of rows scrolled out of view, and closes
+    ''' the cell editors, which no longer sit on their cells.
+    ''' </summary>
+    Friend Sub RepositionProgressBars() Handles lsv_files.Resize, lsv_files.ColumnWidthChanged
+        cierra_caseta()
+        For index As Integer = 0 To lsv_files.Items.Count - 1
+            Dim bar As ColorProgressBar = ItemProgressBars(index + 1)
+            bar.Bounds = Rectangle.Inflate(lsv_files.Items(index).SubItems(CInt(bar.Tag)).Bounds, -1, -1)
+            bar.Visible = index >= lsv_files.TopItem.Index
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Sizes the list's columns on the running form's thread. It is Shared so that a worker thread
+    ''' reaches the running form, not a default instance of its own.
+    ''' </summary>
+    Friend Shared Sub changeSizeColumnThread()
+        Dim form As MainForm = Application.OpenForms.OfType(Of MainForm)().First()
+        form.Invoke(New NoArgAction(Sub() form.OnListResize(form.lsv_files, EventArgs.Empty)))
     End Sub
 
     ''' <summary>

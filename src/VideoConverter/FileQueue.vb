@@ -1,0 +1,17 @@
+Namespace VideoConverter
+''' <summary>
+''' The files waiting for the Adder, the chosen profile row, the preview player, and the row that
+''' converts now: its start and end, its length, and its chosen and original channel counts.
+''' </summary>
+Friend NotInheritable Class FileQueue
+    Friend Shared filesSelected As New List(Of String)
+    Friend Shared ex As List(Of String) = filesSelected
+    Friend Shared formatIndex As Integer
+    Friend Shared videoPlayer As Object = New VideoShowerLib.Video
+    Friend Shared xTime As Integer
+    Friend Shared yTime As Integer
+    Friend Shared maxTime As Integer
+    Friend Shared tamaño As Long
+    Friend Shared tamañoOriginal As Long
+End Class
+End Namespace

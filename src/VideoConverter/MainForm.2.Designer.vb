@@ -1,8 +1,0 @@
-Namespace VideoConverter
-    Partial Class MainForm
-        Inherits System.Windows.Forms.Form
-
-
-
-    End Class
-End Namespace
