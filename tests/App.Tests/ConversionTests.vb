@@ -34,10 +34,32 @@ Public Class ConversionTests
             Assert.All(form.lsv_files.Controls.OfType(Of ColorProgressBar)(), Sub(bar) Assert.Equal(100, bar.Progress()))
             form.btn_showlog.PerformClick()
             Assert.Contains("conv2.avi", My.Forms.FFmpegLog.TextBox1.Text)
+            AppState.InfoText &= "more"
+            form.MenuItem09.PerformClick()
+            Assert.EndsWith("more", My.Forms.FFmpegLog.TextBox1.Text)
+            Assert.Equal({StringTable.GetString(880255872)}, Dialogs(Sub() form.MenuItem13.PerformClick()))
             form.ckb_same_dir.Checked = True
             Assert.False(form.txb_filename.Enabled)
             Convert(form, seen)
             Assert.Contains("mpeg4", Probe(IO.Path.Combine(Folder, "conv2.avi")))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AFailedRowGetsTheFailedColourAndTheQueueGoesOn()
+        Dim first As String = MakeClip("bad1.mp4", 1)
+        Dim second As String = MakeClip("bad2.mp4", 1)
+        Using form As MainForm = OpenMainForm()
+            form.ckb_same_dir.Checked = True
+            form.cbb_profile.SelectedIndex = 1
+            form.btn_profile_option.PerformClick()
+            My.Forms.SettingsForm.VideoCodecBox.Text = "nosuchcodec"
+            My.Forms.SettingsForm.OkButton.PerformClick()
+            Drop(form, first, second)
+            Convert(form, New HashSet(Of String))
+            Assert.Equal(second, form.hilo.fichero)
+            Assert.All(form.lsv_files.Controls.OfType(Of ColorProgressBar)(), Sub(bar) Assert.Equal(Color.FromArgb(120, 255, 0, 0), bar.PbColor))
+            Assert.Contains("nosuchcodec", AppState.InfoText)
         End Using
     End Sub
 

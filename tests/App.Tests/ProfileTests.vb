@@ -29,6 +29,11 @@ Public Class ProfileTests
             Assert.Equal(StringTable.GetString(880257676), EncodingProfile.ProfileName)
             Assert.Equal(".avi", EncodingProfile.extension())
             Assert.Equal("mpeg4", EncodingProfile.VideoCodec)
+            For row As Integer = 0 To 16
+                DrawRow(form, row)
+            Next
+            Assert.Equal("mpeg4", EncodingProfile.VideoCodec)
+            Assert.Equal(1200, EncodingProfile.VideoBitrate)
             form.cbb_profile.SelectedIndex = 4
             Assert.Equal(StringTable.GetString(880256482), EncodingProfile.ProfileName)
             Assert.Equal("mpeg4", EncodingProfile.VideoCodec)
