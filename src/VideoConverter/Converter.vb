@@ -53,7 +53,6 @@ Public Class Converter
         Dim channels As String = EncodingProfile.AudioChannels
         If FileQueue.tamaño >= 1 AndAlso FileQueue.tamaño <= FileQueue.tamañoOriginal Then channels = FileQueue.tamaño.ToString()
         arguments &= " -c:a " & EncodingProfile.AudioCodec & " -ac " & channels & " -b:a " & EncodingProfile.AudioBitrate & "k -nostats -progress pipe:1 """ & ficheroCreado & """"
-        AppState.InfoText &= "ffmpeg " & arguments & Environment.NewLine
         _process = New Process With {.EnableRaisingEvents = True}
         _process.StartInfo = New ProcessStartInfo("ffmpeg", arguments) With {.UseShellExecute = False, .CreateNoWindow = True, .RedirectStandardOutput = True, .RedirectStandardError = True}
         AddHandler _process.OutputDataReceived, AddressOf OnProgressLine

@@ -273,9 +273,10 @@ Partial Public Class MainForm
 
     ''' <summary>
     ''' Lays each row's bar over its cell, hides the bars of rows scrolled out of view, and closes
-    ''' the cell editors, which no longer sit on their cells.
+    ''' the cell editors, which no longer sit on their cells. A resize reaches it through the width
+    ''' OnListResize gives column 1.
     ''' </summary>
-    Friend Sub RepositionProgressBars() Handles lsv_files.Resize, lsv_files.ColumnWidthChanged
+    Friend Sub RepositionProgressBars() Handles lsv_files.ColumnWidthChanged
         cierra_caseta()
         For index As Integer = 0 To lsv_files.Items.Count - 1
             Dim bar As ColorProgressBar = ItemProgressBars(index + 1)
