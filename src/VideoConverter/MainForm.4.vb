@@ -135,10 +135,11 @@ Partial Public Class MainForm
     End Sub
 
     ''' <summary>
-    ''' Process.Start with a folder path opens that folder in the shell's file window.
+    ''' xdg-open opens the folder in the desktop's file window; quoted, a folder whose name has a
+    ''' space reaches it as one argument.
     ''' </summary>
     Private Sub OnOpenFolderClick(ByVal sender As Object, ByVal e As EventArgs) Handles btn_target_dir.Click
-        Process.Start(AppState.OutputFolder)
+        Process.Start("xdg-open", """" & AppState.OutputFolder & """")
     End Sub
 
 #End Region

@@ -46,6 +46,29 @@ Public Class ConversionTests
     End Sub
 
     <Fact>
+    Public Sub OpenFolderHandsTheOutputFolderToXdgOpenWhole()
+        Dim target As String = IO.Directory.CreateDirectory(IO.Path.Combine(Folder, "my out")).FullName
+        Dim bin As String = IO.Directory.CreateDirectory(IO.Path.Combine(Folder, "bin")).FullName
+        Dim received As String = IO.Path.Combine(Folder, "xdg-open.args")
+        IO.File.WriteAllText(IO.Path.Combine(bin, "xdg-open"), "#!/bin/sh" & vbLf & "printf '%s\n' ""$@"" > """ & received & """" & vbLf)
+        Run("chmod", "+x """ & IO.Path.Combine(bin, "xdg-open") & """")
+        Dim path As String = Environment.GetEnvironmentVariable("PATH")
+        Environment.SetEnvironmentVariable("PATH", bin & ":" & path)
+        Try
+            Using form As MainForm = OpenMainForm()
+                form.dlg_output.SelectedPath = target
+                Dialogs(Sub() form.btn_browse_target.PerformClick())
+                form.btn_target_dir.PerformClick()
+                Pump(Function() IO.File.Exists(received) AndAlso IO.File.ReadAllText(received).EndsWith(vbLf), 10)
+                Assert.True(form.Visible)
+                Assert.Equal({target & IO.Path.DirectorySeparatorChar}, IO.File.ReadAllLines(received))
+            End Using
+        Finally
+            Environment.SetEnvironmentVariable("PATH", path)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub AFailedRowGetsTheFailedColourAndTheQueueGoesOn()
         Dim first As String = MakeClip("bad1.mp4", 1)
         Dim second As String = MakeClip("bad2.mp4", 1)
