@@ -267,7 +267,6 @@ Partial Public Class MainForm
     Friend Sub ListView_AddProgressBar(ByVal list As ListView, ByVal index As Integer, ByVal column As Integer, ByVal subtitles As Boolean)
         ReDim Preserve ItemProgressBars(index + 1)
         ItemProgressBars(index + 1) = New ColorProgressBar With {.Parent = list, .Tag = column, .PbColor = ActiveColor}
-        ItemProgressBars(index + 1).BringToFront()
         RepositionProgressBars()
     End Sub
 

@@ -8,6 +8,18 @@ Public Class QueueTests
         Assert.True(form.lsv_files.Items(row).SubItems(6).Bounds.Contains(bar.Bounds), "bar off its row")
     End Sub
 
+    ''' <summary>
+    ''' Whether the screen shows the bar's gray border at its left edge.
+    ''' </summary>
+    Private Shared Function Drawn(ByVal form As MainForm, ByVal bar As ColorProgressBar) As Boolean
+        Using shot As New Bitmap(1, bar.Height)
+            Using graphics As Graphics = Graphics.FromImage(shot)
+                graphics.CopyFromScreen(form.lsv_files.PointToScreen(bar.Location), Point.Empty, shot.Size)
+            End Using
+            Return Enumerable.Range(0, bar.Height).Any(Function(y) shot.GetPixel(0, y).ToArgb() = Color.Gray.ToArgb())
+        End Using
+    End Function
+
     <Fact>
     Public Sub MediaInfoReaderReadsTheClipsDuration()
         Dim reader As New MediaInfoReader
@@ -22,11 +34,17 @@ Public Class QueueTests
         Dim second As String = MakeClip("second.mp4", 1)
         Using form As MainForm = OpenMainForm()
             Drop(form, first, second)
+            Raise(form.lsv_files, "OnKeyDown", New KeyEventArgs(Keys.Control Or Keys.A))
+            form.lsvm_remove.PerformClick()
+            Drop(form, first, second)
             Assert.False(My.Forms.Adder.Visible)
             Assert.Equal({"first.mp4", "second.mp4"}, form.lsv_files.Items.Cast(Of ListViewItem).Select(Function(item) item.SubItems(1).Text))
             Assert.Equal(second, form.lsv_files.Items(1).ToolTipText)
-            Assert.Equal(2, Bars(form).Count)
-            AssertBarOnRow(form, Bars(form).Single(Function(bar) bar.Top > form.lsv_files.Items(1).Bounds.Top - 2), 1)
+            Dim rows As List(Of ColorProgressBar) = Bars(form).OrderBy(Function(bar) bar.Top).ToList()
+            Assert.Equal(2, rows.Count)
+            AssertBarOnRow(form, rows(0), 0)
+            AssertBarOnRow(form, rows(1), 1)
+            Pump(Function() rows.All(Function(bar) Drawn(form, bar)), 5)
         End Using
     End Sub
 
