@@ -206,16 +206,16 @@ Public Class Adder
         in_procedure = True
 
         'inizializza la progress
-        Pbuser1.Maximum = FileQueue.ex.Count
+        Me.Invoke(New MethodInvoker(Sub() Pbuser1.Maximum = FileQueue.ex.Count))
 
         'inizializza i colori degli progres 
-        Pbuser1.PbColor = Color.FromArgb(110, 60, 102, 141)
+        Me.Invoke(New MethodInvoker(Sub() Pbuser1.PbColor = Color.FromArgb(110, 60, 102, 141)))
 
 
         Dim index As Integer
         For index = 0 To FileQueue.ex.Count - 1
 
-            Me.Pbuser1.Value = index
+            Me.Invoke(New MethodInvoker(Sub() Me.Pbuser1.Value = index))
 
             If userStop = True Then Exit For
 

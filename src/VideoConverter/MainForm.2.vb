@@ -61,6 +61,7 @@ Partial Public Class MainForm
                 ' A selected row shows only the name, in white on blue, at the row top in the
                 ' list's own font. The settings summary is drawn only for unselected rows.
                 g.DrawString(text, ListBox1.Font, nonSelected, e.Bounds.Left + newImage.Width + 5, e.Bounds.Top)
+                newImage.Dispose()
             Else
                 ' The white fill clears the full row, including any blue left from when the row
                 ' was selected.
@@ -592,14 +593,18 @@ Partial Public Class MainForm
                 ' newImage here is the one declared in this Else branch. If the index matched no
                 ' case, userDefinedMode is still Nothing at this point.
                 g.DrawString(userDefinedMode, mutedFont, mutedText, e.Bounds.Left + newImage.Width + 5, e.Bounds.Top + 17)
+                newImage.Dispose()
             End If
 
-            ' The four brushes are created anew on every draw. Each is disposed here so they do
-            ' not pile up as rows repaint.
+            ' The four brushes, the two fonts and the sizing image are created anew on every draw.
+            ' Each is disposed here so they do not pile up as rows repaint.
             selected.Dispose()
             nonSelected.Dispose()
             foreText.Dispose()
             mutedText.Dispose()
+            foreFont.Dispose()
+            mutedFont.Dispose()
+            myImage.Dispose()
             selected = Nothing
             nonSelected = Nothing
             foreText = Nothing

@@ -317,6 +317,7 @@ Partial Public Class MainForm
         If _isScanning Then Return
         Dim subIndex As Integer
         Dim hit As ListViewHitTestInfo = Me.lista.HitTest(e.X, e.Y)
+        If hit.SubItem Is Nothing Then Return
         Dim item As ListViewItem
         Dim column As Integer
         For Each item In Me.lista.Items
@@ -519,7 +520,11 @@ Partial Public Class MainForm
         Dim col As System.Drawing.Color = System.Drawing.Color.FromArgb(70, System.Drawing.Color.GreenYellow)
         Dim sb As New System.Drawing.SolidBrush(col)
         ch.FillRectangle(sb, re)
+        sb.Dispose()
+        ch.Dispose()
+        Dim replaced As Image = Me.progreso.BackgroundImage
         Me.progreso.BackgroundImage = img
+        replaced.Dispose()
     End Sub
 
     Private Sub ShowProgress() Handles hilo.Started
@@ -549,7 +554,9 @@ Partial Public Class MainForm
         Me.labelEstado.Text = ResourceStrings.Texts(18)
         Me.labelTime.Text = ResourceStrings.Texts(21) & StringTable.GetString(880257179)
         Dim img As Bitmap = ImageResources.GetBitmap08()
+        Dim replaced As Image = Me.progreso.BackgroundImage
         Me.progreso.BackgroundImage = img
+        replaced.Dispose()
         Me.videoNext.Visible = True
         Application.DoEvents()
         ' The last row re-enables the controls. With _autoAdvance False the next row starts; with

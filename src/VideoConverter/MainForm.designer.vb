@@ -183,7 +183,7 @@ Partial Class MainForm
         Me.btn_showlog.Size = New System.Drawing.Size(52, 67)
         Me.btn_showlog.Text = "Logs"
         Me.btn_showlog.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
-        Me.btn_showlog.ToolTipText = "Advance"
+        Me.btn_showlog.ToolTipText = "Logs"
         '
         'ToolStripSeparator5
         '

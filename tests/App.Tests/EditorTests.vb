@@ -20,6 +20,9 @@ Public Class EditorTests
     Public Sub EditingTheStartMovesTheCellTheIndicatorAndThePreview()
         Using form As MainForm = OpenMainForm()
             Dim row As ListViewItem = AddRow(form, MakeClip("edit.mp4", 10), "00:00:00", "00:00:10")
+            row.Selected = True
+            Raise(form.lsv_files, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 5, form.lsv_files.ClientSize.Height - 5, 0))
+            Assert.False(form.casetaTextoItem.Visible)
             ClickCell(form, 0, 2)
             Assert.True(form.casetaTextoItem.Visible)
             form.casetaTextoItem.Text = "00:00:04"

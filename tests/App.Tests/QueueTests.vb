@@ -32,12 +32,16 @@ Public Class QueueTests
     Public Sub DroppedFilesBecomeRowsWithTheirBars()
         Dim first As String = MakeClip("first.mp4", 1)
         Dim second As String = MakeClip("second.mp4", 1)
+        Dim adderBar As ColorProgressBar = My.Forms.Adder.Pbuser1
+        Dim offThread As Boolean = False
+        AddHandler adderBar.Invalidated, Sub() offThread = offThread OrElse adderBar.InvokeRequired
         Using form As MainForm = OpenMainForm()
             Drop(form, first, second)
             Raise(form.lsv_files, "OnKeyDown", New KeyEventArgs(Keys.Control Or Keys.A))
             form.lsvm_remove.PerformClick()
             Drop(form, first, second)
             Assert.False(My.Forms.Adder.Visible)
+            Assert.False(offThread, "the Adder's bar changed off the UI thread")
             Assert.Equal({"first.mp4", "second.mp4"}, form.lsv_files.Items.Cast(Of ListViewItem).Select(Function(item) item.SubItems(1).Text))
             Assert.Equal(second, form.lsv_files.Items(1).ToolTipText)
             Dim rows As List(Of ColorProgressBar) = Bars(form).OrderBy(Function(bar) bar.Top).ToList()
