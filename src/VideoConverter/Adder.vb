@@ -141,7 +141,7 @@ Public Class Adder
                 MyItem.ToolTipText = videoFile
 
                 Dim newSubitem_duration As New ListViewItem.ListViewSubItem
-                newSubitem_duration.Text = Formatter.ei(videoFile)
+                newSubitem_duration.Text = IO.Path.GetFileName(videoFile)
                 MyItem.SubItems.Add(newSubitem_duration)
 
                 Dim newSubitem_percent As New ListViewItem.ListViewSubItem

@@ -1,6 +1,6 @@
 Namespace VideoConverter
 ''' <summary>
-''' Time texts, file names and output folders.
+''' Time texts, media file types and output folders.
 ''' </summary>
 Friend NotInheritable Class Formatter
 
@@ -32,13 +32,6 @@ Friend NotInheritable Class Formatter
 
     Friend Shared Function playTime(ByVal seconds As Integer) As String
         Return FormatTime(seconds)
-    End Function
-
-    ''' <summary>
-    ''' The file name of a path, without its folder.
-    ''' </summary>
-    Friend Shared Function ei(ByVal path As String) As String
-        Return IO.Path.GetFileName(path)
     End Function
 
     ''' <summary>

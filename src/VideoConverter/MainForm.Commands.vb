@@ -97,9 +97,9 @@ Partial Public Class MainForm
         ' The text is copied at the moment of the click, so later changes to InfoText do not reach
         ' an open window until it is shown again. Setting SelectionStart to the text length puts
         ' the caret after the last character.
-        AppContext.Forms.InfoForm.InfoTextBox.Text = AppState.InfoText
-        AppContext.Forms.InfoForm.InfoTextBox.SelectionStart = AppContext.Forms.InfoForm.InfoTextBox.Text.Length
-        AppContext.Forms.InfoForm.Show()
+        My.Forms.FFmpegLog.TextBox1.Text = AppState.InfoText
+        My.Forms.FFmpegLog.TextBox1.SelectionStart = My.Forms.FFmpegLog.TextBox1.Text.Length
+        My.Forms.FFmpegLog.Show()
     End Sub
 
     ''' <summary>
@@ -145,7 +145,7 @@ Partial Public Class MainForm
 #End Region
 
     Private Sub OnShowSettingsClick(ByVal sender As Object, ByVal e As EventArgs) Handles btn_preference.Click, btn_profile_option.Click
-        AppContext.Forms.SettingsForm.Show()
+        My.Forms.SettingsForm.Show()
     End Sub
 
 
@@ -874,7 +874,7 @@ Partial Public Class MainForm
 #End Region
 
     Private Sub OnShowLogClick(ByVal sender As Object, ByVal e As EventArgs) Handles btn_showlog.Click
-        AppContext.Forms.LogForm.Show()
+        My.Forms.FFmpegLog.Show()
     End Sub
 
     Private Sub OnShowAboutClick(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem13.Click

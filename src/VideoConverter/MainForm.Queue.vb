@@ -243,9 +243,9 @@ Partial Public Class MainForm
                 FileQueue.filesSelected.Add(dialogoAbrir.FileNames(index).ToString)
             Next index
             If FileQueue.filesSelected.Count > Nothing Then
-                ' SearchForm is given this form before it is shown modally.
-                AppContext.Forms().SearchForm().laMain = Me
-                AppContext.Forms().SearchForm().ShowDialog()
+                ' The Adder is given this form before it is shown modally.
+                My.Forms.Adder.laMain = Me
+                My.Forms.Adder.ShowDialog()
             End If
         Catch ex As Exception
 
@@ -275,8 +275,8 @@ Partial Public Class MainForm
             End If
         Next
         If FileQueue.filesSelected.Count > Nothing Then
-            AppContext.Forms().SearchForm().laMain = Me
-            AppContext.Forms().SearchForm().ShowDialog()
+            My.Forms.Adder.laMain = Me
+            My.Forms.Adder.ShowDialog()
         End If
     End Sub
 
