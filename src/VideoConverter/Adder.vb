@@ -52,9 +52,9 @@ Public Class Adder
         'carica i filmini sulle robe della coda
 
         GetDataFileList(laMain)
-        Me.LblTitle.Text = ResourceStrings.en(51)
-        Me.Text = ResourceStrings.en(50)
-        Me.Button1.Text = ResourceStrings.en(52)
+        Me.LblTitle.Text = ResourceStrings.Texts(51)
+        Me.Text = ResourceStrings.Texts(50)
+        Me.Button1.Text = ResourceStrings.Texts(52)
 
     End Sub
 
@@ -206,20 +206,20 @@ Public Class Adder
         in_procedure = True
 
         'inizializza la progress
-        Me.Invoke(New MethodInvoker(Sub() Pbuser1.Maximum = FileQueue.ex.Count))
+        Me.Invoke(New MethodInvoker(Sub() Pbuser1.Maximum = FileQueue.filesSelected.Count))
 
         'inizializza i colori degli progres 
         Me.Invoke(New MethodInvoker(Sub() Pbuser1.PbColor = Color.FromArgb(110, 60, 102, 141)))
 
 
         Dim index As Integer
-        For index = 0 To FileQueue.ex.Count - 1
+        For index = 0 To FileQueue.filesSelected.Count - 1
 
             Me.Invoke(New MethodInvoker(Sub() Me.Pbuser1.Value = index))
 
             If userStop = True Then Exit For
 
-            videoFile = FileQueue.ex(index).ToString  'SET MAIN LABEL VIDEOFILE PROPERTY 
+            videoFile = FileQueue.filesSelected(index).ToString  'SET MAIN LABEL VIDEOFILE PROPERTY 
 
 
             'SET SECOND LABEL WITH CURRENT INDEX ADDER AND TOTAL INDEX 
@@ -246,7 +246,7 @@ Public Class Adder
                 ' Val reads the leading number, so "90500" gives 90.5, which CLng rounds to 90
                 ' (banker's rounding). Text that is not numeric gives 0.
                 Dim duration As Long = CLng(Val(v_buff_size) / 1000)
-                v_buff_size = Formatter.eh(duration)
+                v_buff_size = Formatter.FormatTime(duration)
 
                 'lunghezza del filmato e dimensioni default (usare le MediaInfo)
                 m_size = String.Empty

@@ -5,7 +5,6 @@ Namespace VideoConverter
 ''' </summary>
 Friend NotInheritable Class FileQueue
     Friend Shared filesSelected As New List(Of String)
-    Friend Shared ex As List(Of String) = filesSelected
     Friend Shared formatIndex As Integer
     Friend Shared videoPlayer As Object = New VideoShowerLib.Video
     Friend Shared xTime As Integer

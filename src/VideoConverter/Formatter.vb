@@ -22,18 +22,6 @@ Friend NotInheritable Class Formatter
         Return String.Format("{0:00}:{1:00}:{2:00}", seconds \ 3600, (seconds \ 60) Mod 60, seconds Mod 60)
     End Function
 
-    Friend Shared Function getDec(ByVal text As String) As Integer
-        Return ParseTime(text)
-    End Function
-
-    Friend Shared Function eh(ByVal seconds As Long) As String
-        Return FormatTime(CInt(seconds))
-    End Function
-
-    Friend Shared Function playTime(ByVal seconds As Integer) As String
-        Return FormatTime(seconds)
-    End Function
-
     ''' <summary>
     ''' True for a media file the program takes, judged by its extension.
     ''' </summary>

@@ -82,8 +82,8 @@ Partial Public Class MainForm
         tlp_target.BackgroundImage = preview
         ' With no item, the slider gets a fixed span of 0 to 100. SeekSelectedItem passes the same
         ' three arguments as start, end and the value stored in the end column's Tag.
-        RangeSlider.Reset(True)
-        RangeSlider.SetRange(0, 100, 100)
+        RangeSlider.normal_indicator(True)
+        RangeSlider.normal_indicator(0, 100, 100)
         If tlp_target.Visible = True Then
             tlp_target.Visible = False
         End If
@@ -181,7 +181,7 @@ Partial Public Class MainForm
                 ' The slider is rebuilt from the column text, not from the position argument, so
                 ' it receives the value after a FormatTime and ParseTime round trip. The third
                 ' argument comes from the Tag on column 3, converted with CStr.
-                RangeSlider.SetRange(Formatter.ParseTime(FileListView.SelectedItems(0).SubItems(2).Text), Formatter.ParseTime(FileListView.SelectedItems(0).SubItems(3).Text), Formatter.ParseTime(CStr(FileListView.SelectedItems(0).SubItems(3).Tag)))
+                RangeSlider.normal_indicator(Formatter.ParseTime(FileListView.SelectedItems(0).SubItems(2).Text), Formatter.ParseTime(FileListView.SelectedItems(0).SubItems(3).Text), Formatter.ParseTime(CStr(FileListView.SelectedItems(0).SubItems(3).Tag)))
             End If
         Catch ex As Exception
         End Try

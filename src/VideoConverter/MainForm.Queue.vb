@@ -178,15 +178,15 @@ Partial Public Class MainForm
             Case StringTable.GetString(880256105)
                 EncodingProfile.ApplyFormat18()
         End Select
-        Dim setting1 As String = MessageHelper.readConfigData(caracteristicas.Text & StringTable.GetString(880257944), StringTable.GetString(880258046), String.Empty)
-        Dim setting2 As String = MessageHelper.readConfigData(caracteristicas.Text & StringTable.GetString(880257944), StringTable.GetString(880257999), String.Empty)
-        Dim setting3 As String = MessageHelper.readConfigData(caracteristicas.Text & StringTable.GetString(880257944), StringTable.GetString(880258015), String.Empty)
-        Dim setting4 As String = MessageHelper.readConfigData(caracteristicas.Text & StringTable.GetString(880257944), StringTable.GetString(880257585), String.Empty)
-        Dim setting5 As String = MessageHelper.readConfigData(caracteristicas.Text & StringTable.GetString(880257944), StringTable.GetString(880257536), String.Empty)
-        Dim setting6 As String = MessageHelper.readConfigData(caracteristicas.Text & StringTable.GetString(880257944), StringTable.GetString(880257555), String.Empty)
-        Dim setting7 As String = MessageHelper.readConfigData(caracteristicas.Text & StringTable.GetString(880257944), StringTable.GetString(880257636), String.Empty)
-        Dim setting8 As String = MessageHelper.readConfigData(caracteristicas.Text & StringTable.GetString(880257944), StringTable.GetString(880257657), String.Empty)
-        Dim setting9 As String = MessageHelper.readConfigData(caracteristicas.Text & StringTable.GetString(880257944), StringTable.GetString(880257612), String.Empty)
+        Dim setting1 As String = MessageHelper.ReadSetting(caracteristicas.Text & StringTable.GetString(880257944), StringTable.GetString(880258046), String.Empty)
+        Dim setting2 As String = MessageHelper.ReadSetting(caracteristicas.Text & StringTable.GetString(880257944), StringTable.GetString(880257999), String.Empty)
+        Dim setting3 As String = MessageHelper.ReadSetting(caracteristicas.Text & StringTable.GetString(880257944), StringTable.GetString(880258015), String.Empty)
+        Dim setting4 As String = MessageHelper.ReadSetting(caracteristicas.Text & StringTable.GetString(880257944), StringTable.GetString(880257585), String.Empty)
+        Dim setting5 As String = MessageHelper.ReadSetting(caracteristicas.Text & StringTable.GetString(880257944), StringTable.GetString(880257536), String.Empty)
+        Dim setting6 As String = MessageHelper.ReadSetting(caracteristicas.Text & StringTable.GetString(880257944), StringTable.GetString(880257555), String.Empty)
+        Dim setting7 As String = MessageHelper.ReadSetting(caracteristicas.Text & StringTable.GetString(880257944), StringTable.GetString(880257636), String.Empty)
+        Dim setting8 As String = MessageHelper.ReadSetting(caracteristicas.Text & StringTable.GetString(880257944), StringTable.GetString(880257657), String.Empty)
+        Dim setting9 As String = MessageHelper.ReadSetting(caracteristicas.Text & StringTable.GetString(880257944), StringTable.GetString(880257612), String.Empty)
 
         ' Saved values only override what the ApplyFormat call above has just set, so the Select
         ' Case must stay first. An empty string means nothing was saved for that key.
@@ -205,7 +205,7 @@ Partial Public Class MainForm
         If setting9 <> String.Empty Then EncodingProfile.AudioBitrate = Val(setting9)
 
         ' The uppercased format is saved under a fixed key after its settings are applied.
-        MessageHelper.registerConfigData(StringTable.GetString(880257944), StringTable.GetString(880258023), caracteristicas.Text.ToUpper)
+        MessageHelper.WriteSetting(StringTable.GetString(880257944), StringTable.GetString(880258023), caracteristicas.Text.ToUpper)
     End Sub
 #End Region
 
@@ -341,12 +341,12 @@ Partial Public Class MainForm
                                 ' The start time may range from 0 up to one below the current end,
                                 ' so with end 60 it accepts 0 to 59. The last argument is 1 for
                                 ' start and 2 for end.
-                                Me.casetaTextoItem.rango(hit.SubItem.Text, Nothing, Formatter.getDec(item.SubItems.Item(3).Text) - 1, column - 1)
+                                Me.casetaTextoItem.rango(hit.SubItem.Text, Nothing, Formatter.ParseTime(item.SubItems.Item(3).Text) - 1, column - 1)
                             Else
                                 ' The end time may range from one past the start up to the maximum
                                 ' kept in the Tag of column 3; with start 10, end 60 and maximum
                                 ' 120 the end accepts 11 to 120.
-                                Me.casetaTextoItem.rango(hit.SubItem.Text, Formatter.getDec(item.SubItems.Item(2).Text) + 1, Formatter.getDec(CType(item.SubItems.Item(3).Tag, String)), column - 1)
+                                Me.casetaTextoItem.rango(hit.SubItem.Text, Formatter.ParseTime(item.SubItems.Item(2).Text) + 1, Formatter.ParseTime(CType(item.SubItems.Item(3).Tag, String)), column - 1)
                             End If
                             Me.casetaTextoItem.Visible = True
                             Me.casetaTextoItem.Focus()
@@ -434,12 +434,12 @@ Partial Public Class MainForm
                 End If
                 CType(FileQueue.videoPlayer, VideoShowerLib.Ivideo).openVideo(Me.lista.SelectedItems.Item(0).ToolTipText)
                 ' A start of 0 previews position 5 instead.
-                If Formatter.getDec(Me.lista.SelectedItems.Item(0).SubItems.Item(2).Text) = Nothing Then
+                If Formatter.ParseTime(Me.lista.SelectedItems.Item(0).SubItems.Item(2).Text) = Nothing Then
                     CType(FileQueue.videoPlayer, VideoShowerLib.Ivideo).showCurrentVideoAt(5)
                 Else
-                    CType(FileQueue.videoPlayer, VideoShowerLib.Ivideo).showCurrentVideoAt(Formatter.getDec(Me.lista.SelectedItems.Item(0).SubItems.Item(2).Text))
+                    CType(FileQueue.videoPlayer, VideoShowerLib.Ivideo).showCurrentVideoAt(Formatter.ParseTime(Me.lista.SelectedItems.Item(0).SubItems.Item(2).Text))
                 End If
-                Me.videoNext.normal_indicator(Formatter.getDec(Me.lista.SelectedItems.Item(0).SubItems.Item(2).Text), Formatter.getDec(Me.lista.SelectedItems.Item(0).SubItems.Item(3).Text), Formatter.getDec(CType(Me.lista.SelectedItems.Item(0).SubItems.Item(3).Tag, String)))
+                Me.videoNext.normal_indicator(Formatter.ParseTime(Me.lista.SelectedItems.Item(0).SubItems.Item(2).Text), Formatter.ParseTime(Me.lista.SelectedItems.Item(0).SubItems.Item(3).Text), Formatter.ParseTime(CType(Me.lista.SelectedItems.Item(0).SubItems.Item(3).Tag, String)))
                 Me.videoNext.normal_indicator(False)
             End If
         Catch ex As Exception
@@ -477,10 +477,10 @@ Partial Public Class MainForm
         Next
         Me.lista.Items(_currentIndex).Selected = True
 
-        FileQueue.xTime = Formatter.getDec(Me.lista.Items.Item(_currentIndex).SubItems.Item(2).Text)
-        FileQueue.yTime = Formatter.getDec(Me.lista.Items.Item(_currentIndex).SubItems.Item(3).Text)
+        FileQueue.xTime = Formatter.ParseTime(Me.lista.Items.Item(_currentIndex).SubItems.Item(2).Text)
+        FileQueue.yTime = Formatter.ParseTime(Me.lista.Items.Item(_currentIndex).SubItems.Item(3).Text)
         ' The maximum time is kept in the Tag of column 3, not in its text.
-        FileQueue.maxTime = Formatter.getDec(CType(Me.lista.Items.Item(_currentIndex).SubItems.Item(3).Tag, String))
+        FileQueue.maxTime = Formatter.ParseTime(CType(Me.lista.Items.Item(_currentIndex).SubItems.Item(3).Tag, String))
         ' Column 4 text and Tag must convert to Long, or the conversion throws.
         FileQueue.tamaño = CType(Me.lista.Items.Item(_currentIndex).SubItems.Item(4).Text, Long)
         FileQueue.tamañoOriginal = CType(Me.lista.Items.Item(_currentIndex).SubItems.Item(4).Tag, Long)
@@ -505,8 +505,8 @@ Partial Public Class MainForm
         ' The bar for row i is stored at index i + 1.
         Me.ItemProgressBars(_currentIndex + 1).Progress(CInt(hilo.progreso))
 
-        Me.labelEstado.Text = ResourceStrings.Texts(29) & StringTable.GetString(880249723) & Formatter.playTime(hilo.isVideoDuration) & StringTable.GetString(880255427) & hilo.isDuracion.ToString & StringTable.GetString(880255436)
-        Me.labelTime.Text = ResourceStrings.Texts(21) & StringTable.GetString(880249723) & Formatter.playTime(CInt(hilo.isProgresoTime))
+        Me.labelEstado.Text = ResourceStrings.Texts(29) & StringTable.GetString(880249723) & Formatter.FormatTime(hilo.isVideoDuration) & StringTable.GetString(880255427) & hilo.isDuracion.ToString & StringTable.GetString(880255436)
+        Me.labelTime.Text = ResourceStrings.Texts(21) & StringTable.GetString(880249723) & Formatter.FormatTime(CInt(hilo.isProgresoTime))
         Dim img As Bitmap = ImageResources.GetBitmap08()
         Dim ch As System.Drawing.Graphics = System.Drawing.Graphics.FromImage(img)
         Dim re As Rectangle

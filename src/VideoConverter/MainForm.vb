@@ -227,11 +227,11 @@ Partial Public Class MainForm
     ''' </summary>
     Private Sub MainForm_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
         ReDim ItemProgressBars(0)
-        AppState.OutputFolder = MessageHelper.es(StringTable.GetString(880257259), StringTable.GetString(880257272), Environment.GetFolderPath(Environment.SpecialFolder.Personal))
+        AppState.OutputFolder = MessageHelper.ReadSetting(StringTable.GetString(880257259), StringTable.GetString(880257272), Environment.GetFolderPath(Environment.SpecialFolder.Personal))
         Formatter.NormalizePath(AppState.OutputFolder)
         txb_filename.Text = AppState.OutputFolder
-        ckb_same_dir.Checked = MessageHelper.es(StringTable.GetString(880255448), StringTable.GetString(880255017), String.Empty) = StringTable.GetString(880249054)
-        Dim lastProfile As String = MessageHelper.es(StringTable.GetString(880257944), StringTable.GetString(880258023), String.Empty)
+        ckb_same_dir.Checked = MessageHelper.ReadSetting(StringTable.GetString(880255448), StringTable.GetString(880255017), String.Empty) = StringTable.GetString(880249054)
+        Dim lastProfile As String = MessageHelper.ReadSetting(StringTable.GetString(880257944), StringTable.GetString(880258023), String.Empty)
         PopulateFormats()
         FileQueue.formatIndex = Math.Max(cbb_profile.FindStringExact(lastProfile), 0)
         cbb_profile.SelectedIndex = FileQueue.formatIndex

@@ -13,9 +13,5 @@ Friend NotInheritable Class ResourceStrings
     Friend Shared Function Texts(ByVal id As Integer) As String
         Return Table(id)
     End Function
-
-    Friend Shared Function en(ByVal id As Integer) As String
-        Return Texts(id)
-    End Function
 End Class
 End Namespace

@@ -31,14 +31,6 @@ Public Class VideoPreview
         Invalidate()
     End Sub
 
-    Public Sub Reset(ByVal normal As Boolean)
-        normal_indicator(normal)
-    End Sub
-
-    Public Sub SetRange(ByVal startPosition As Integer, ByVal endPosition As Integer, ByVal maximum As Integer)
-        normal_indicator(startPosition, endPosition, maximum)
-    End Sub
-
     Private Function ToX(ByVal position As Integer) As Integer
         Return CInt(position * (ClientSize.Width - 1) / Math.Max(1, _maximum))
     End Function
