@@ -237,11 +237,11 @@ Public Class Adder
 
                 myFile = New MediaInfoReader
                 'assegna il percorso del file ogg
-                myFile.cg(videoFile)
+                myFile.Open(videoFile)
 
                 Dim buffer As String = String.Empty
 
-                v_buff_size = myFile.cg(StreamKind.General, 0, StringTable.jy(880249612), InfoFlags.Text, InfoFlags.Name)
+                v_buff_size = myFile.Get(StreamKind.General, 0, StringTable.jy(880249612), InfoFlags.Text, InfoFlags.Name)
 
                 ' Val reads the leading number, so "90500" gives 90.5, which CLng rounds to 90
                 ' (banker's rounding). Text that is not numeric gives 0.
@@ -252,18 +252,18 @@ Public Class Adder
                 m_size = String.Empty
 
 
-                buffer = myFile.cg(StreamKind.Video, 0, StringTable.jy(880249627), InfoFlags.Text, InfoFlags.Name)
+                buffer = myFile.Get(StreamKind.Video, 0, StringTable.jy(880249627), InfoFlags.Text, InfoFlags.Name)
 
                 ' The second key is tried only when the first returns nothing.
-                If buffer = String.Empty Then buffer = myFile.cg(StreamKind.Video, 0, StringTable.jy(880249710), InfoFlags.Text, InfoFlags.Name)
+                If buffer = String.Empty Then buffer = myFile.Get(StreamKind.Video, 0, StringTable.jy(880249710), InfoFlags.Text, InfoFlags.Name)
                 If buffer <> String.Empty Then
                     m_noVideo = False
                     m_size = buffer + StringTable.jy(880249723)
-                    buffer = myFile.cg(StreamKind.Video, 0, StringTable.jy(880249667), InfoFlags.Text, InfoFlags.Name)
+                    buffer = myFile.Get(StreamKind.Video, 0, StringTable.jy(880249667), InfoFlags.Text, InfoFlags.Name)
                     m_size += buffer + StringTable.jy(880249679)
-                    buffer = myFile.cg(StreamKind.Video, 0, StringTable.jy(880249687), InfoFlags.Text, InfoFlags.Name)
+                    buffer = myFile.Get(StreamKind.Video, 0, StringTable.jy(880249687), InfoFlags.Text, InfoFlags.Name)
                     m_size += buffer + StringTable.jy(880249723)
-                    buffer = myFile.cg(StreamKind.Video, 0, StringTable.jy(880249764), InfoFlags.Text, InfoFlags.Name)
+                    buffer = myFile.Get(StreamKind.Video, 0, StringTable.jy(880249764), InfoFlags.Text, InfoFlags.Name)
 
                     duration = CLng(Val(buffer) / 1000)
                     m_size += duration.ToString + StringTable.jy(880249778)
@@ -275,28 +275,28 @@ Public Class Adder
 
 
                 'Audio track 
-                buffer = myFile.cg(StreamKind.Audio, 0, StringTable.jy(880249627), InfoFlags.Text, InfoFlags.Name)
-                If buffer = String.Empty Then buffer = myFile.cg(StreamKind.Audio, 0, StringTable.jy(880249710), InfoFlags.Text, InfoFlags.Name)
+                buffer = myFile.Get(StreamKind.Audio, 0, StringTable.jy(880249627), InfoFlags.Text, InfoFlags.Name)
+                If buffer = String.Empty Then buffer = myFile.Get(StreamKind.Audio, 0, StringTable.jy(880249710), InfoFlags.Text, InfoFlags.Name)
                 m_size += buffer + StringTable.jy(880249723)
 
-                buffer = myFile.cg(StreamKind.Audio, 0, StringTable.jy(880249764), InfoFlags.Text, InfoFlags.Name)
+                buffer = myFile.Get(StreamKind.Audio, 0, StringTable.jy(880249764), InfoFlags.Text, InfoFlags.Name)
 
                 duration = CLng(Val(buffer) / 1000)
                 m_size += duration.ToString + StringTable.jy(880249791)
 
-                buffer = myFile.cg(StreamKind.Audio, 0, StringTable.jy(880249738), InfoFlags.Text, InfoFlags.Name)
+                buffer = myFile.Get(StreamKind.Audio, 0, StringTable.jy(880249738), InfoFlags.Text, InfoFlags.Name)
 
                 m_size += StringTable.jy(880249723) + buffer + StringTable.jy(880249755)
 
                 'Canali audio 
 
-                Dim channelBuffer As String = myFile.cg(StreamKind.Audio, 0, StringTable.jy(880249828), InfoFlags.Text, InfoFlags.Name)
+                Dim channelBuffer As String = myFile.Get(StreamKind.Audio, 0, StringTable.jy(880249828), InfoFlags.Text, InfoFlags.Name)
 
                 ' An empty value gives 0 channels, which also leaves the cell uncoloured.
                 m_channel = Val(channelBuffer)
 
                 'Subtitles
-                buffer = myFile.cg(StreamKind.General, 0, StringTable.jy(880249846), InfoFlags.Text, InfoFlags.Name)
+                buffer = myFile.Get(StreamKind.General, 0, StringTable.jy(880249846), InfoFlags.Text, InfoFlags.Name)
                 ' Any non-empty text counts as subtitles; MyPb is passed on with the row's bar.
                 If buffer.Length > 0 Then
                     MyPb = True
@@ -304,7 +304,7 @@ Public Class Adder
                     MyPb = False
                 End If
 
-                myFile.wf()
+                myFile.Close()
 
                 ItemAdd()
 

@@ -35,9 +35,9 @@ Public Class Converter
     ''' </summary>
     Public Sub caso()
         Dim reader As New MediaInfoReader
-        reader.cg(fichero)
-        isVideoDuration = CInt(Val(reader.cg(StreamKind.General, 0, "Duration", InfoFlags.Text, InfoFlags.Name)) / 1000)
-        reader.wf()
+        reader.Open(fichero)
+        isVideoDuration = CInt(Val(reader.Get(StreamKind.General, 0, "Duration", InfoFlags.Text, InfoFlags.Name)) / 1000)
+        reader.Close()
         Dim arguments As String = "-y -nostdin -ss " & FileQueue.xTime & " -i """ & fichero & """"
         If FileQueue.yTime > FileQueue.xTime Then
             isDuracion = FileQueue.yTime - FileQueue.xTime

@@ -17,9 +17,9 @@ Public Class FormatSelector
     Public Sub updateStringURL(ByVal path As String, ByVal value As Integer, ByVal row As Integer)
         _row = row
         Dim reader As New MediaInfoReader
-        reader.cg(path)
-        Dim channels As Integer = CInt(Val(reader.cg(StreamKind.Audio, 0, "Channel(s)", InfoFlags.Text, InfoFlags.Name)))
-        reader.wf()
+        reader.Open(path)
+        Dim channels As Integer = CInt(Val(reader.Get(StreamKind.Audio, 0, "Channel(s)", InfoFlags.Text, InfoFlags.Name)))
+        reader.Close()
         Items.Clear()
         For count As Integer = 1 To channels
             Items.Add(count)

@@ -32,7 +32,7 @@ Friend Class MediaInfoReader
     ''' <summary>
     ''' Opens the file; returns 1 when MediaInfo could read it, else 0.
     ''' </summary>
-    Friend Function cg(ByVal fileName As String) As Integer
+    Friend Function Open(ByVal fileName As String) As Integer
         handle = MediaInfoA_New()
         Return MediaInfoA_Open(handle, fileName).ToInt32()
     End Function
@@ -40,14 +40,14 @@ Friend Class MediaInfoReader
     ''' <summary>
     ''' The value of a parameter of the given stream, or an empty string.
     ''' </summary>
-    Friend Function cg(ByVal kind As StreamKind, ByVal number As Integer, ByVal parameter As String, ByVal info As InfoFlags, ByVal search As InfoFlags) As String
+    Friend Function [Get](ByVal kind As StreamKind, ByVal number As Integer, ByVal parameter As String, ByVal info As InfoFlags, ByVal search As InfoFlags) As String
         Return Runtime.InteropServices.Marshal.PtrToStringAnsi(MediaInfoA_Get(handle, kind, New IntPtr(number), parameter, info, search))
     End Function
 
     ''' <summary>
     ''' Closes the file and frees the library's handle.
     ''' </summary>
-    Friend Sub wf()
+    Friend Sub Close()
         MediaInfoA_Close(handle)
         MediaInfoA_Delete(handle)
     End Sub

@@ -23,9 +23,9 @@ Public Class QueueTests
     <Fact>
     Public Sub MediaInfoReaderReadsTheClipsDuration()
         Dim reader As New MediaInfoReader
-        Assert.Equal(1, reader.cg(MakeClip("two.mp4", 2)))
-        Assert.InRange(CInt(Val(reader.cg(StreamKind.General, 0, "Duration", InfoFlags.Text, InfoFlags.Name))), 1900, 2100)
-        reader.wf()
+        Assert.Equal(1, reader.Open(MakeClip("two.mp4", 2)))
+        Assert.InRange(CInt(Val(reader.Get(StreamKind.General, 0, "Duration", InfoFlags.Text, InfoFlags.Name))), 1900, 2100)
+        reader.Close()
     End Sub
 
     <Fact>
