@@ -17,13 +17,13 @@ Friend NotInheritable Class EncodingProfile
     Friend Shared AudioBitrate As Integer
 
     ' Summary slots, named after the key each stands beside in the list's summary.
-    Friend Shared cr As String
-    Friend Shared ct As String
-    Friend Shared cp As Integer
-    Friend Shared cs As String
-    Friend Shared cq As Integer
-    Friend Shared cw As String
-    Friend Shared cx As String
+    Friend Shared SummaryContainer As String
+    Friend Shared SummaryFrameSize As String
+    Friend Shared SummaryVideoBitrate As Integer
+    Friend Shared SummaryVideoCodec As String
+    Friend Shared SummaryAudioBitrate As Integer
+    Friend Shared SummaryAudioCodec As String
+    Friend Shared SummaryAudioChannels As String
 
     ' One row per format, ApplyFormat01 first: container, video codec, frame size, aspect ratio,
     ' frame rate, audio codec, audio channels, video and audio bitrate (kbit/s). An empty video
@@ -74,13 +74,13 @@ Friend NotInheritable Class EncodingProfile
 
     Private Shared Sub Summarize(ByVal number As Integer)
         Dim values As String() = Formats(number - 1)
-        cr = values(0)
-        cs = values(1)
-        ct = values(2)
-        cw = values(5)
-        cx = values(6)
-        cp = CInt(values(7))
-        cq = CInt(values(8))
+        SummaryContainer = values(0)
+        SummaryVideoCodec = values(1)
+        SummaryFrameSize = values(2)
+        SummaryAudioCodec = values(5)
+        SummaryAudioChannels = values(6)
+        SummaryVideoBitrate = CInt(values(7))
+        SummaryAudioBitrate = CInt(values(8))
     End Sub
 
     Friend Shared Sub ApplyFormat01()
@@ -155,74 +155,74 @@ Friend NotInheritable Class EncodingProfile
         ApplyFormat(18)
     End Sub
 
-    ' The summary of each profile list row, by row: 0 df, 1 dg, 2 wj, 3 dc, 4 dv, 5 dn, 6 dr, 7 dp,
-    ' 8 dm, 9 dl, 10 dk, 11 dj, 12 dt, 13 ds, 14 dh, 15 dd, 16 de.
+    ' SummarizeFormatNN fills the summary slots with the defaults of the format ApplyFormatNN
+    ' applies, in the order the profile list's rows call them.
 
-    Friend Shared Sub df()
+    Friend Shared Sub SummarizeFormat01()
         Summarize(1)
     End Sub
 
-    Friend Shared Sub dg()
+    Friend Shared Sub SummarizeFormat02()
         Summarize(2)
     End Sub
 
-    Friend Shared Sub wj()
+    Friend Shared Sub SummarizeFormat13()
         Summarize(13)
     End Sub
 
-    Friend Shared Sub dc()
+    Friend Shared Sub SummarizeFormat14()
         Summarize(14)
     End Sub
 
-    Friend Shared Sub dv()
+    Friend Shared Sub SummarizeFormat07()
         Summarize(7)
     End Sub
 
-    Friend Shared Sub dn()
+    Friend Shared Sub SummarizeFormat08()
         Summarize(8)
     End Sub
 
-    Friend Shared Sub dr()
+    Friend Shared Sub SummarizeFormat09()
         Summarize(9)
     End Sub
 
-    Friend Shared Sub dp()
+    Friend Shared Sub SummarizeFormat10()
         Summarize(10)
     End Sub
 
-    Friend Shared Sub dm()
+    Friend Shared Sub SummarizeFormat06()
         Summarize(6)
     End Sub
 
-    Friend Shared Sub dl()
+    Friend Shared Sub SummarizeFormat04()
         Summarize(4)
     End Sub
 
-    Friend Shared Sub dk()
+    Friend Shared Sub SummarizeFormat05()
         Summarize(5)
     End Sub
 
-    Friend Shared Sub dj()
+    Friend Shared Sub SummarizeFormat17()
         Summarize(17)
     End Sub
 
-    Friend Shared Sub dt()
+    Friend Shared Sub SummarizeFormat12()
         Summarize(12)
     End Sub
 
-    Friend Shared Sub ds()
+    Friend Shared Sub SummarizeFormat11()
         Summarize(11)
     End Sub
 
-    Friend Shared Sub dh()
+    Friend Shared Sub SummarizeFormat03()
         Summarize(3)
     End Sub
 
-    Friend Shared Sub dd()
+    Friend Shared Sub SummarizeFormat15()
         Summarize(15)
     End Sub
 
-    Friend Shared Sub de()
+    Friend Shared Sub SummarizeFormat16()
         Summarize(16)
     End Sub
 End Class

@@ -68,7 +68,7 @@ Partial Public Class MainForm
                 g.FillRectangle(nonSelected, e.Bounds)
                 Dim newImage As Image = ImageList2.Images(e.Index)
                 g.DrawImage(newImage, 5, e.Bounds.Top + (e.Bounds.Height - newImage.Height) \ 2)
-                ' The name sits 3 px below the row top in bold 10 pt, and the summary at 522 sits
+                ' The name sits 3 px below the row top in bold 10 pt, and the summary sits
                 ' 17 px below it in 8 pt. Both start 5 px past the icon's right edge, so a wider
                 ' icon shifts the text and a shorter row clips the summary.
                 g.DrawString(text, foreFont, foreText, e.Bounds.Left + newImage.Width + 5, e.Bounds.Top + 3)
@@ -93,7 +93,7 @@ Partial Public Class MainForm
                 Select Case e.Index
 
                     ' "Case = 0" is the comparison form of Case and matches the same value as
-                    ' "Case 0" at 86.
+                    ' "Case 0".
                     Case = 0
 
                         sectionKey = StringTable.jy(880258036)
@@ -120,18 +120,18 @@ Partial Public Class MainForm
                             ' after this call. Whatever the call leaves in them is what this row
                             ' shows, so the call must stay before the concatenation. Each row
                             ' calls its own method.
-                            EncodingProfile.df()
+                            EncodingProfile.SummarizeFormat01()
 
                             ' The default summary has the same layout and separators as the saved
-                            ' one at 80. cr, ct, cp, cs and cq fill the slots the saved name,
+                            ' one below. The summary slots fill the places the saved name,
                             ' video codec, size, audio codec and bitrate fill there, so both kinds
                             ' of row look alike.
-                            userDefinedMode = StringTable.jy(880257631) & EncodingProfile.cr & StringTable.jy(880249723) & EncodingProfile.ct & StringTable.jy(880249723) & EncodingProfile.cp.ToString & StringTable.jy(880257709) & EncodingProfile.cs & StringTable.jy(880249723) & EncodingProfile.cq.ToString & StringTable.jy(880257665)
+                            userDefinedMode = StringTable.jy(880257631) & EncodingProfile.SummaryContainer & StringTable.jy(880249723) & EncodingProfile.SummaryFrameSize & StringTable.jy(880249723) & EncodingProfile.SummaryVideoBitrate.ToString & StringTable.jy(880257709) & EncodingProfile.SummaryVideoCodec & StringTable.jy(880249723) & EncodingProfile.SummaryAudioBitrate.ToString & StringTable.jy(880257665)
                         Else
 
                             ' Only the name, video codec, size, audio codec and bitrate appear in
                             ' a video row. Changing a separator or prefix here without the same
-                            ' change at 77 makes saved and default rows differ in layout.
+                            ' change in the default summary makes saved and default rows differ in layout.
                             userDefinedMode = StringTable.jy(880257631) & nameValue & StringTable.jy(880249723) & videoCodecValue & StringTable.jy(880249723) & sizeValue.ToString & StringTable.jy(880257709) & audioCodecValue & StringTable.jy(880249723) & bitrateValue.ToString & StringTable.jy(880257665)
 
                         End If
@@ -140,7 +140,7 @@ Partial Public Class MainForm
                         ' early, as reaching End Select would.
                         Exit Select
 
-                    ' Same pattern as row 0, with its own section key and the dg defaults.
+                    ' Same pattern as row 0, with its own section key and format's defaults.
                     Case 1
 
                         sectionKey = StringTable.jy(880257676)
@@ -157,9 +157,9 @@ Partial Public Class MainForm
 
                         If nameValue = String.Empty Then
 
-                            EncodingProfile.dg()
+                            EncodingProfile.SummarizeFormat02()
 
-                            userDefinedMode = StringTable.jy(880257631) & EncodingProfile.cr & StringTable.jy(880249723) & EncodingProfile.ct & StringTable.jy(880249723) & EncodingProfile.cp.ToString & StringTable.jy(880257709) & EncodingProfile.cs & StringTable.jy(880249723) & EncodingProfile.cq.ToString & StringTable.jy(880257665)
+                            userDefinedMode = StringTable.jy(880257631) & EncodingProfile.SummaryContainer & StringTable.jy(880249723) & EncodingProfile.SummaryFrameSize & StringTable.jy(880249723) & EncodingProfile.SummaryVideoBitrate.ToString & StringTable.jy(880257709) & EncodingProfile.SummaryVideoCodec & StringTable.jy(880249723) & EncodingProfile.SummaryAudioBitrate.ToString & StringTable.jy(880257665)
                         Else
 
                             userDefinedMode = StringTable.jy(880257631) & nameValue & StringTable.jy(880249723) & videoCodecValue & StringTable.jy(880249723) & sizeValue.ToString & StringTable.jy(880257709) & audioCodecValue & StringTable.jy(880249723) & bitrateValue.ToString & StringTable.jy(880257665)
@@ -184,9 +184,9 @@ Partial Public Class MainForm
 
                         If nameValue = String.Empty Then
 
-                            EncodingProfile.wj()
+                            EncodingProfile.SummarizeFormat13()
 
-                            userDefinedMode = StringTable.jy(880257631) & EncodingProfile.cr & StringTable.jy(880249723) & EncodingProfile.ct & StringTable.jy(880249723) & EncodingProfile.cp.ToString & StringTable.jy(880257709) & EncodingProfile.cs & StringTable.jy(880249723) & EncodingProfile.cq.ToString & StringTable.jy(880257665)
+                            userDefinedMode = StringTable.jy(880257631) & EncodingProfile.SummaryContainer & StringTable.jy(880249723) & EncodingProfile.SummaryFrameSize & StringTable.jy(880249723) & EncodingProfile.SummaryVideoBitrate.ToString & StringTable.jy(880257709) & EncodingProfile.SummaryVideoCodec & StringTable.jy(880249723) & EncodingProfile.SummaryAudioBitrate.ToString & StringTable.jy(880257665)
                         Else
 
                             userDefinedMode = StringTable.jy(880257631) & nameValue & StringTable.jy(880249723) & videoCodecValue & StringTable.jy(880249723) & sizeValue.ToString & StringTable.jy(880257709) & audioCodecValue & StringTable.jy(880249723) & bitrateValue.ToString & StringTable.jy(880257665)
@@ -211,9 +211,9 @@ Partial Public Class MainForm
 
                         If nameValue = String.Empty Then
 
-                            EncodingProfile.dc()
+                            EncodingProfile.SummarizeFormat14()
 
-                            userDefinedMode = StringTable.jy(880257631) & EncodingProfile.cr & StringTable.jy(880249723) & EncodingProfile.ct & StringTable.jy(880249723) & EncodingProfile.cp.ToString & StringTable.jy(880257709) & EncodingProfile.cs & StringTable.jy(880249723) & EncodingProfile.cq.ToString & StringTable.jy(880257665)
+                            userDefinedMode = StringTable.jy(880257631) & EncodingProfile.SummaryContainer & StringTable.jy(880249723) & EncodingProfile.SummaryFrameSize & StringTable.jy(880249723) & EncodingProfile.SummaryVideoBitrate.ToString & StringTable.jy(880257709) & EncodingProfile.SummaryVideoCodec & StringTable.jy(880249723) & EncodingProfile.SummaryAudioBitrate.ToString & StringTable.jy(880257665)
                         Else
 
                             userDefinedMode = StringTable.jy(880257631) & nameValue & StringTable.jy(880249723) & videoCodecValue & StringTable.jy(880249723) & sizeValue.ToString & StringTable.jy(880257709) & audioCodecValue & StringTable.jy(880249723) & bitrateValue.ToString & StringTable.jy(880257665)
@@ -238,9 +238,9 @@ Partial Public Class MainForm
 
                         If nameValue = String.Empty Then
 
-                            EncodingProfile.dv()
+                            EncodingProfile.SummarizeFormat07()
 
-                            userDefinedMode = StringTable.jy(880257631) & EncodingProfile.cr & StringTable.jy(880249723) & EncodingProfile.ct & StringTable.jy(880249723) & EncodingProfile.cp.ToString & StringTable.jy(880257709) & EncodingProfile.cs & StringTable.jy(880249723) & EncodingProfile.cq.ToString & StringTable.jy(880257665)
+                            userDefinedMode = StringTable.jy(880257631) & EncodingProfile.SummaryContainer & StringTable.jy(880249723) & EncodingProfile.SummaryFrameSize & StringTable.jy(880249723) & EncodingProfile.SummaryVideoBitrate.ToString & StringTable.jy(880257709) & EncodingProfile.SummaryVideoCodec & StringTable.jy(880249723) & EncodingProfile.SummaryAudioBitrate.ToString & StringTable.jy(880257665)
                         Else
 
                             userDefinedMode = StringTable.jy(880257631) & nameValue & StringTable.jy(880249723) & videoCodecValue & StringTable.jy(880249723) & sizeValue.ToString & StringTable.jy(880257709) & audioCodecValue & StringTable.jy(880249723) & bitrateValue.ToString & StringTable.jy(880257665)
@@ -265,9 +265,9 @@ Partial Public Class MainForm
 
                         If nameValue = String.Empty Then
 
-                            EncodingProfile.dn()
+                            EncodingProfile.SummarizeFormat08()
 
-                            userDefinedMode = StringTable.jy(880257631) & EncodingProfile.cr & StringTable.jy(880249723) & EncodingProfile.ct & StringTable.jy(880249723) & EncodingProfile.cp.ToString & StringTable.jy(880257709) & EncodingProfile.cs & StringTable.jy(880249723) & EncodingProfile.cq.ToString & StringTable.jy(880257665)
+                            userDefinedMode = StringTable.jy(880257631) & EncodingProfile.SummaryContainer & StringTable.jy(880249723) & EncodingProfile.SummaryFrameSize & StringTable.jy(880249723) & EncodingProfile.SummaryVideoBitrate.ToString & StringTable.jy(880257709) & EncodingProfile.SummaryVideoCodec & StringTable.jy(880249723) & EncodingProfile.SummaryAudioBitrate.ToString & StringTable.jy(880257665)
                         Else
 
                             userDefinedMode = StringTable.jy(880257631) & nameValue & StringTable.jy(880249723) & videoCodecValue & StringTable.jy(880249723) & sizeValue.ToString & StringTable.jy(880257709) & audioCodecValue & StringTable.jy(880249723) & bitrateValue.ToString & StringTable.jy(880257665)
@@ -292,9 +292,9 @@ Partial Public Class MainForm
 
                         If nameValue = String.Empty Then
 
-                            EncodingProfile.dr()
+                            EncodingProfile.SummarizeFormat09()
 
-                            userDefinedMode = StringTable.jy(880257631) & EncodingProfile.cr & StringTable.jy(880249723) & EncodingProfile.ct & StringTable.jy(880249723) & EncodingProfile.cp.ToString & StringTable.jy(880257709) & EncodingProfile.cs & StringTable.jy(880249723) & EncodingProfile.cq.ToString & StringTable.jy(880257665)
+                            userDefinedMode = StringTable.jy(880257631) & EncodingProfile.SummaryContainer & StringTable.jy(880249723) & EncodingProfile.SummaryFrameSize & StringTable.jy(880249723) & EncodingProfile.SummaryVideoBitrate.ToString & StringTable.jy(880257709) & EncodingProfile.SummaryVideoCodec & StringTable.jy(880249723) & EncodingProfile.SummaryAudioBitrate.ToString & StringTable.jy(880257665)
                         Else
 
                             userDefinedMode = StringTable.jy(880257631) & nameValue & StringTable.jy(880249723) & videoCodecValue & StringTable.jy(880249723) & sizeValue.ToString & StringTable.jy(880257709) & audioCodecValue & StringTable.jy(880249723) & bitrateValue.ToString & StringTable.jy(880257665)
@@ -319,9 +319,9 @@ Partial Public Class MainForm
 
                         If nameValue = String.Empty Then
 
-                            EncodingProfile.dp()
+                            EncodingProfile.SummarizeFormat10()
 
-                            userDefinedMode = StringTable.jy(880257631) & EncodingProfile.cr & StringTable.jy(880249723) & EncodingProfile.ct & StringTable.jy(880249723) & EncodingProfile.cp.ToString & StringTable.jy(880257709) & EncodingProfile.cs & StringTable.jy(880249723) & EncodingProfile.cq.ToString & StringTable.jy(880257665)
+                            userDefinedMode = StringTable.jy(880257631) & EncodingProfile.SummaryContainer & StringTable.jy(880249723) & EncodingProfile.SummaryFrameSize & StringTable.jy(880249723) & EncodingProfile.SummaryVideoBitrate.ToString & StringTable.jy(880257709) & EncodingProfile.SummaryVideoCodec & StringTable.jy(880249723) & EncodingProfile.SummaryAudioBitrate.ToString & StringTable.jy(880257665)
                         Else
 
                             userDefinedMode = StringTable.jy(880257631) & nameValue & StringTable.jy(880249723) & videoCodecValue & StringTable.jy(880249723) & sizeValue.ToString & StringTable.jy(880257709) & audioCodecValue & StringTable.jy(880249723) & bitrateValue.ToString & StringTable.jy(880257665)
@@ -346,9 +346,9 @@ Partial Public Class MainForm
 
                         If nameValue = String.Empty Then
 
-                            EncodingProfile.dm()
+                            EncodingProfile.SummarizeFormat06()
 
-                            userDefinedMode = StringTable.jy(880257631) & EncodingProfile.cr & StringTable.jy(880249723) & EncodingProfile.ct & StringTable.jy(880249723) & EncodingProfile.cp.ToString & StringTable.jy(880257709) & EncodingProfile.cs & StringTable.jy(880249723) & EncodingProfile.cq.ToString & StringTable.jy(880257665)
+                            userDefinedMode = StringTable.jy(880257631) & EncodingProfile.SummaryContainer & StringTable.jy(880249723) & EncodingProfile.SummaryFrameSize & StringTable.jy(880249723) & EncodingProfile.SummaryVideoBitrate.ToString & StringTable.jy(880257709) & EncodingProfile.SummaryVideoCodec & StringTable.jy(880249723) & EncodingProfile.SummaryAudioBitrate.ToString & StringTable.jy(880257665)
                         Else
 
                             userDefinedMode = StringTable.jy(880257631) & nameValue & StringTable.jy(880249723) & videoCodecValue & StringTable.jy(880249723) & sizeValue.ToString & StringTable.jy(880257709) & audioCodecValue & StringTable.jy(880249723) & bitrateValue.ToString & StringTable.jy(880257665)
@@ -373,9 +373,9 @@ Partial Public Class MainForm
 
                         If nameValue = String.Empty Then
 
-                            EncodingProfile.dl()
+                            EncodingProfile.SummarizeFormat04()
 
-                            userDefinedMode = StringTable.jy(880257631) & EncodingProfile.cr & StringTable.jy(880249723) & EncodingProfile.ct & StringTable.jy(880249723) & EncodingProfile.cp.ToString & StringTable.jy(880257709) & EncodingProfile.cs & StringTable.jy(880249723) & EncodingProfile.cq.ToString & StringTable.jy(880257665)
+                            userDefinedMode = StringTable.jy(880257631) & EncodingProfile.SummaryContainer & StringTable.jy(880249723) & EncodingProfile.SummaryFrameSize & StringTable.jy(880249723) & EncodingProfile.SummaryVideoBitrate.ToString & StringTable.jy(880257709) & EncodingProfile.SummaryVideoCodec & StringTable.jy(880249723) & EncodingProfile.SummaryAudioBitrate.ToString & StringTable.jy(880257665)
                         Else
 
                             userDefinedMode = StringTable.jy(880257631) & nameValue & StringTable.jy(880249723) & videoCodecValue & StringTable.jy(880249723) & sizeValue.ToString & StringTable.jy(880257709) & audioCodecValue & StringTable.jy(880249723) & bitrateValue.ToString & StringTable.jy(880257665)
@@ -400,9 +400,9 @@ Partial Public Class MainForm
 
                         If nameValue = String.Empty Then
 
-                            EncodingProfile.dk()
+                            EncodingProfile.SummarizeFormat05()
 
-                            userDefinedMode = StringTable.jy(880257631) & EncodingProfile.cr & StringTable.jy(880249723) & EncodingProfile.ct & StringTable.jy(880249723) & EncodingProfile.cp.ToString & StringTable.jy(880257709) & EncodingProfile.cs & StringTable.jy(880249723) & EncodingProfile.cq.ToString & StringTable.jy(880257665)
+                            userDefinedMode = StringTable.jy(880257631) & EncodingProfile.SummaryContainer & StringTable.jy(880249723) & EncodingProfile.SummaryFrameSize & StringTable.jy(880249723) & EncodingProfile.SummaryVideoBitrate.ToString & StringTable.jy(880257709) & EncodingProfile.SummaryVideoCodec & StringTable.jy(880249723) & EncodingProfile.SummaryAudioBitrate.ToString & StringTable.jy(880257665)
                         Else
 
                             userDefinedMode = StringTable.jy(880257631) & nameValue & StringTable.jy(880249723) & videoCodecValue & StringTable.jy(880249723) & sizeValue.ToString & StringTable.jy(880257709) & audioCodecValue & StringTable.jy(880249723) & bitrateValue.ToString & StringTable.jy(880257665)
@@ -427,9 +427,9 @@ Partial Public Class MainForm
 
                         If nameValue = String.Empty Then
 
-                            EncodingProfile.dj()
+                            EncodingProfile.SummarizeFormat17()
 
-                            userDefinedMode = StringTable.jy(880257631) & EncodingProfile.cr & StringTable.jy(880249723) & EncodingProfile.ct & StringTable.jy(880249723) & EncodingProfile.cp.ToString & StringTable.jy(880257709) & EncodingProfile.cs & StringTable.jy(880249723) & EncodingProfile.cq.ToString & StringTable.jy(880257665)
+                            userDefinedMode = StringTable.jy(880257631) & EncodingProfile.SummaryContainer & StringTable.jy(880249723) & EncodingProfile.SummaryFrameSize & StringTable.jy(880249723) & EncodingProfile.SummaryVideoBitrate.ToString & StringTable.jy(880257709) & EncodingProfile.SummaryVideoCodec & StringTable.jy(880249723) & EncodingProfile.SummaryAudioBitrate.ToString & StringTable.jy(880257665)
                         Else
 
                             userDefinedMode = StringTable.jy(880257631) & nameValue & StringTable.jy(880249723) & videoCodecValue & StringTable.jy(880249723) & sizeValue.ToString & StringTable.jy(880257709) & audioCodecValue & StringTable.jy(880249723) & bitrateValue.ToString & StringTable.jy(880257665)
@@ -454,9 +454,9 @@ Partial Public Class MainForm
 
                         If nameValue = String.Empty Then
 
-                            EncodingProfile.dt()
+                            EncodingProfile.SummarizeFormat12()
 
-                            userDefinedMode = StringTable.jy(880257631) & EncodingProfile.cr & StringTable.jy(880249723) & EncodingProfile.ct & StringTable.jy(880249723) & EncodingProfile.cp.ToString & StringTable.jy(880257709) & EncodingProfile.cs & StringTable.jy(880249723) & EncodingProfile.cq.ToString & StringTable.jy(880257665)
+                            userDefinedMode = StringTable.jy(880257631) & EncodingProfile.SummaryContainer & StringTable.jy(880249723) & EncodingProfile.SummaryFrameSize & StringTable.jy(880249723) & EncodingProfile.SummaryVideoBitrate.ToString & StringTable.jy(880257709) & EncodingProfile.SummaryVideoCodec & StringTable.jy(880249723) & EncodingProfile.SummaryAudioBitrate.ToString & StringTable.jy(880257665)
                         Else
 
                             userDefinedMode = StringTable.jy(880257631) & nameValue & StringTable.jy(880249723) & videoCodecValue & StringTable.jy(880249723) & sizeValue.ToString & StringTable.jy(880257709) & audioCodecValue & StringTable.jy(880249723) & bitrateValue.ToString & StringTable.jy(880257665)
@@ -481,9 +481,9 @@ Partial Public Class MainForm
 
                         If nameValue = String.Empty Then
 
-                            EncodingProfile.ds()
+                            EncodingProfile.SummarizeFormat11()
 
-                            userDefinedMode = StringTable.jy(880257631) & EncodingProfile.cr & StringTable.jy(880249723) & EncodingProfile.ct & StringTable.jy(880249723) & EncodingProfile.cp.ToString & StringTable.jy(880257709) & EncodingProfile.cs & StringTable.jy(880249723) & EncodingProfile.cq.ToString & StringTable.jy(880257665)
+                            userDefinedMode = StringTable.jy(880257631) & EncodingProfile.SummaryContainer & StringTable.jy(880249723) & EncodingProfile.SummaryFrameSize & StringTable.jy(880249723) & EncodingProfile.SummaryVideoBitrate.ToString & StringTable.jy(880257709) & EncodingProfile.SummaryVideoCodec & StringTable.jy(880249723) & EncodingProfile.SummaryAudioBitrate.ToString & StringTable.jy(880257665)
                         Else
 
                             userDefinedMode = StringTable.jy(880257631) & nameValue & StringTable.jy(880249723) & videoCodecValue & StringTable.jy(880249723) & sizeValue.ToString & StringTable.jy(880257709) & audioCodecValue & StringTable.jy(880249723) & bitrateValue.ToString & StringTable.jy(880257665)
@@ -508,9 +508,9 @@ Partial Public Class MainForm
 
                         If nameValue = String.Empty Then
 
-                            EncodingProfile.dh()
+                            EncodingProfile.SummarizeFormat03()
 
-                            userDefinedMode = StringTable.jy(880257631) & EncodingProfile.cr & StringTable.jy(880249723) & EncodingProfile.ct & StringTable.jy(880249723) & EncodingProfile.cp.ToString & StringTable.jy(880257709) & EncodingProfile.cs & StringTable.jy(880249723) & EncodingProfile.cq.ToString & StringTable.jy(880257665)
+                            userDefinedMode = StringTable.jy(880257631) & EncodingProfile.SummaryContainer & StringTable.jy(880249723) & EncodingProfile.SummaryFrameSize & StringTable.jy(880249723) & EncodingProfile.SummaryVideoBitrate.ToString & StringTable.jy(880257709) & EncodingProfile.SummaryVideoCodec & StringTable.jy(880249723) & EncodingProfile.SummaryAudioBitrate.ToString & StringTable.jy(880257665)
                         Else
 
                             userDefinedMode = StringTable.jy(880257631) & nameValue & StringTable.jy(880249723) & videoCodecValue & StringTable.jy(880249723) & sizeValue.ToString & StringTable.jy(880257709) & audioCodecValue & StringTable.jy(880249723) & bitrateValue.ToString & StringTable.jy(880257665)
@@ -540,12 +540,12 @@ Partial Public Class MainForm
                         ' saved name but an empty audio codec still shows defaults.
                         If audioCodecValue = String.Empty Then
 
-                            EncodingProfile.dd()
+                            EncodingProfile.SummarizeFormat15()
 
-                            ' The audio default summary uses cs, cq, cw and cx in the slots that
-                            ' codec, bitrate, sample rate and channels fill at 486. It has its own
+                            ' The audio default summary puts its summary slots where the saved
+                            ' codec, bitrate, sample rate and channels go below. It has its own
                             ' prefix and separators, apart from the video rows.
-                            userDefinedMode = StringTable.jy(880256377) & EncodingProfile.cs & StringTable.jy(880249723) & EncodingProfile.cq.ToString & StringTable.jy(880256327) & EncodingProfile.cw.ToString & StringTable.jy(880256341) & EncodingProfile.cx & StringTable.jy(880256417)
+                            userDefinedMode = StringTable.jy(880256377) & EncodingProfile.SummaryVideoCodec & StringTable.jy(880249723) & EncodingProfile.SummaryAudioBitrate.ToString & StringTable.jy(880256327) & EncodingProfile.SummaryAudioCodec.ToString & StringTable.jy(880256341) & EncodingProfile.SummaryAudioChannels & StringTable.jy(880256417)
 
                         Else
 
@@ -557,7 +557,7 @@ Partial Public Class MainForm
 
                         Exit Select
 
-                    ' Audio-only like row 15, with its own section key and the de defaults.
+                    ' Audio-only like row 15, with its own section key and format's defaults.
                     Case = 16
 
                         ' Row 16 reads the same fields as every other row under its own key. Only
@@ -576,9 +576,9 @@ Partial Public Class MainForm
 
                         If audioCodecValue = String.Empty Then
 
-                            EncodingProfile.de()
+                            EncodingProfile.SummarizeFormat16()
 
-                            userDefinedMode = StringTable.jy(880256377) & EncodingProfile.cs & StringTable.jy(880249723) & EncodingProfile.cq.ToString & StringTable.jy(880256327) & EncodingProfile.cw.ToString & StringTable.jy(880256341) & EncodingProfile.cx & StringTable.jy(880256417)
+                            userDefinedMode = StringTable.jy(880256377) & EncodingProfile.SummaryVideoCodec & StringTable.jy(880249723) & EncodingProfile.SummaryAudioBitrate.ToString & StringTable.jy(880256327) & EncodingProfile.SummaryAudioCodec.ToString & StringTable.jy(880256341) & EncodingProfile.SummaryAudioChannels & StringTable.jy(880256417)
 
                         Else
 
