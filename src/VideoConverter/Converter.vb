@@ -9,16 +9,16 @@ Public Class Converter
     Public Event ProgressChanged()
     Public Event Completed()
 
-    Public fichero As String
-    Public ficheroCreado As String
+    Public SourceFile As String
+    Public OutputFile As String
     ''' <summary>Percent of the part to convert that is done.</summary>
-    Public progreso As Double
+    Public Percent As Double
     ''' <summary>Length of the source, in seconds.</summary>
-    Public isVideoDuration As Integer
+    Public VideoDuration As Integer
     ''' <summary>Length of the part to convert, in seconds.</summary>
-    Public isDuracion As Integer
+    Public Duration As Integer
     ''' <summary>Seconds of the part converted so far.</summary>
-    Public isProgresoTime As Double
+    Public ProgressTime As Double
 
     Private ReadOnly _context As Threading.SynchronizationContext = If(Threading.SynchronizationContext.Current, New Threading.SynchronizationContext)
     Private _process As Process
@@ -33,17 +33,17 @@ Public Class Converter
     ''' Starts FFmpeg. With no end past the start the file converts to its end; the row's channel
     ''' count is used when the source has that many, else the profile's.
     ''' </summary>
-    Public Sub caso()
+    Public Sub Start()
         Dim reader As New MediaInfoReader
-        reader.Open(fichero)
-        isVideoDuration = CInt(Val(reader.Get(StreamKind.General, 0, "Duration", InfoFlags.Text, InfoFlags.Name)) / 1000)
+        reader.Open(SourceFile)
+        VideoDuration = CInt(Val(reader.Get(StreamKind.General, 0, "Duration", InfoFlags.Text, InfoFlags.Name)) / 1000)
         reader.Close()
-        Dim arguments As String = "-y -nostdin -ss " & FileQueue.xTime & " -i """ & fichero & """"
-        If FileQueue.yTime > FileQueue.xTime Then
-            isDuracion = FileQueue.yTime - FileQueue.xTime
-            arguments &= " -t " & isDuracion
+        Dim arguments As String = "-y -nostdin -ss " & FileQueue.StartTime & " -i """ & SourceFile & """"
+        If FileQueue.EndTime > FileQueue.StartTime Then
+            Duration = FileQueue.EndTime - FileQueue.StartTime
+            arguments &= " -t " & Duration
         Else
-            isDuracion = isVideoDuration - FileQueue.xTime
+            Duration = VideoDuration - FileQueue.StartTime
         End If
         If EncodingProfile.VideoCodec = String.Empty Then
             arguments &= " -vn"
@@ -51,8 +51,8 @@ Public Class Converter
             arguments &= " -c:v " & EncodingProfile.VideoCodec & " -s " & EncodingProfile.FrameSize & " -aspect " & EncodingProfile.AspectRatio & " -r " & EncodingProfile.FrameRate & " -b:v " & EncodingProfile.VideoBitrate & "k"
         End If
         Dim channels As String = EncodingProfile.AudioChannels
-        If FileQueue.tamaño >= 1 AndAlso FileQueue.tamaño <= FileQueue.tamañoOriginal Then channels = FileQueue.tamaño.ToString()
-        arguments &= " -c:a " & EncodingProfile.AudioCodec & " -ac " & channels & " -b:a " & EncodingProfile.AudioBitrate & "k -nostats -progress pipe:1 """ & ficheroCreado & """"
+        If FileQueue.Channels >= 1 AndAlso FileQueue.Channels <= FileQueue.SourceChannels Then channels = FileQueue.Channels.ToString()
+        arguments &= " -c:a " & EncodingProfile.AudioCodec & " -ac " & channels & " -b:a " & EncodingProfile.AudioBitrate & "k -nostats -progress pipe:1 """ & OutputFile & """"
         _process = New Process With {.EnableRaisingEvents = True}
         _process.StartInfo = New ProcessStartInfo("ffmpeg", arguments) With {.UseShellExecute = False, .CreateNoWindow = True, .RedirectStandardOutput = True, .RedirectStandardError = True}
         AddHandler _process.OutputDataReceived, AddressOf OnProgressLine
@@ -73,8 +73,8 @@ Public Class Converter
 
     Private Sub OnProgressLine(ByVal sender As Object, ByVal e As DataReceivedEventArgs)
         If e.Data Is Nothing OrElse Not e.Data.StartsWith("out_time_us=") Then Return
-        isProgresoTime = Val(e.Data.Substring(12)) / 1000000
-        progreso = Math.Min(100, isProgresoTime * 100 / Math.Max(1, isDuracion))
+        ProgressTime = Val(e.Data.Substring(12)) / 1000000
+        Percent = Math.Min(100, ProgressTime * 100 / Math.Max(1, Duration))
         _context.Post(Sub(state) RaiseEvent ProgressChanged(), Nothing)
     End Sub
 

@@ -7,10 +7,10 @@ Friend NotInheritable Class FileQueue
     Friend Shared filesSelected As New List(Of String)
     Friend Shared formatIndex As Integer
     Friend Shared videoPlayer As Object = New VideoShowerLib.Video
-    Friend Shared xTime As Integer
-    Friend Shared yTime As Integer
+    Friend Shared StartTime As Integer
+    Friend Shared EndTime As Integer
     Friend Shared maxTime As Integer
-    Friend Shared tamaño As Long
-    Friend Shared tamañoOriginal As Long
+    Friend Shared Channels As Long
+    Friend Shared SourceChannels As Long
 End Class
 End Namespace

@@ -14,7 +14,7 @@ Public Class FormatSelector
         DropDownStyle = ComboBoxStyle.DropDownList
     End Sub
 
-    Public Sub updateStringURL(ByVal path As String, ByVal value As Integer, ByVal row As Integer)
+    Public Sub ListChannels(ByVal path As String, ByVal value As Integer, ByVal row As Integer)
         _row = row
         Dim reader As New MediaInfoReader
         reader.Open(path)

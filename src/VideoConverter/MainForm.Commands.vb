@@ -29,12 +29,12 @@ Partial Public Class MainForm
     Private Sub OnStopClick(ByVal sender As Object, ByVal e As EventArgs) Handles btn_stop.Click, MenuItem07.Click, lsvm_stop.Click
         Try
             ' Without a current task the click does nothing and the flag keeps its value.
-            If hilo IsNot Nothing Then
+            If _converter IsNot Nothing Then
                 _autoAdvance = True
-                If hilo.IsBusy = True Then
+                If _converter.IsBusy = True Then
                     CompleteCurrentItem()
                 End If
-                hilo.Abort()
+                _converter.Abort()
             End If
         Catch ex As Exception
         End Try
@@ -82,8 +82,8 @@ Partial Public Class MainForm
         tlp_target.BackgroundImage = preview
         ' With no item, the slider gets a fixed span of 0 to 100. SeekSelectedItem passes the same
         ' three arguments as start, end and the value stored in the end column's Tag.
-        RangeSlider.normal_indicator(True)
-        RangeSlider.normal_indicator(0, 100, 100)
+        _durationControl.normal_indicator(True)
+        _durationControl.normal_indicator(0, 100, 100)
         If tlp_target.Visible = True Then
             tlp_target.Visible = False
         End If
@@ -162,7 +162,7 @@ Partial Public Class MainForm
     ''' slider. With no selection, SelectedItems(0) throws and the Catch turns the call into a
     ''' no-op.
     ''' </summary>
-    Private Sub SeekSelectedItem(ByVal position As Integer, ByVal marker As Integer) Handles casetaTextoItem.TimeChanged
+    Private Sub SeekSelectedItem(ByVal position As Integer, ByVal marker As Integer) Handles _durationPicker.TimeChanged
         Try
             If FileListView.SelectedItems(0) IsNot Nothing Then
                 ' The video is opened lazily from the row's ToolTipText the first time a position
@@ -181,7 +181,7 @@ Partial Public Class MainForm
                 ' The slider is rebuilt from the column text, not from the position argument, so
                 ' it receives the value after a FormatTime and ParseTime round trip. The third
                 ' argument comes from the Tag on column 3, converted with CStr.
-                RangeSlider.normal_indicator(Formatter.ParseTime(FileListView.SelectedItems(0).SubItems(2).Text), Formatter.ParseTime(FileListView.SelectedItems(0).SubItems(3).Text), Formatter.ParseTime(CStr(FileListView.SelectedItems(0).SubItems(3).Tag)))
+                _durationControl.normal_indicator(Formatter.ParseTime(FileListView.SelectedItems(0).SubItems(2).Text), Formatter.ParseTime(FileListView.SelectedItems(0).SubItems(3).Text), Formatter.ParseTime(CStr(FileListView.SelectedItems(0).SubItems(3).Tag)))
             End If
         Catch ex As Exception
         End Try
@@ -191,7 +191,7 @@ Partial Public Class MainForm
     ''' Takes both positions but writes only the one chosen by marker; the other is ignored. Unlike
     ''' SeekSelectedItem, it leaves the range slider untouched.
     ''' </summary>
-    Private Sub SeekSelectedRange(ByVal startPosition As Integer, ByVal endPosition As Integer, ByVal marker As Integer) Handles videoNext.RangeChanged
+    Private Sub SeekSelectedRange(ByVal startPosition As Integer, ByVal endPosition As Integer, ByVal marker As Integer) Handles _durationControl.RangeChanged
         Try
             If FileListView.SelectedItems(0) IsNot Nothing Then
                 If AppState.Video.isOpen = 0 Then
@@ -211,13 +211,13 @@ Partial Public Class MainForm
     End Sub
 
     ''' <summary>
-    ''' The busy indicator is hidden first, so it goes away even if index is outside the list and
-    ''' the write throws. The duration goes into column 4 as a plain integer string, not through
-    ''' FormatTime like columns 2 and 3.
+    ''' The channel selector is hidden first, so it goes away even if index is outside the list and
+    ''' the write throws. The channel count goes into column 4 as a plain integer string, not
+    ''' through FormatTime like columns 2 and 3.
     ''' </summary>
-    Private Sub UpdateItemDuration(ByVal duration As Integer, ByVal index As Integer) Handles combo.ChannelsChosen
-        combo.Visible = False
-        FileListView.Items(index).SubItems(4).Text = duration.ToString()
+    Private Sub UpdateItemChannels(ByVal channels As Integer, ByVal index As Integer) Handles _audioPicker.ChannelsChosen
+        _audioPicker.Visible = False
+        FileListView.Items(index).SubItems(4).Text = channels.ToString()
     End Sub
 
     ''' <summary>

@@ -8,13 +8,9 @@ Partial Public Class MainForm
     Friend WithEvents caracteristicas As ComboBox
     Friend WithEvents dialogoAbrir As OpenFileDialog
     Friend WithEvents lista As ListView
-    Friend WithEvents casetaTextoItem As New TimeEditor With {.Visible = False}
-    Friend WithEvents combo As New FormatSelector With {.Visible = False}
-    Friend WithEvents videoNext As New VideoPreview With {.Dock = DockStyle.Fill}
     Friend WithEvents labelEstado As Label
     Friend WithEvents labelTime As Label
     Friend WithEvents progreso As Panel
-    Friend WithEvents hilo As Converter
 
     Private Sub OnMeasureItem(ByVal sender As Object, ByVal e As System.Windows.Forms.MeasureItemEventArgs) Handles cbb_profile.MeasureItem
 
@@ -308,9 +304,9 @@ Partial Public Class MainForm
 
 #Region "funciones combo-text box"
     Private Sub OnOverlayMouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles panel_image.MouseDown
-        If Not Me.casetaTextoItem.Visible Then Return
-        Me.casetaTextoItem.actualiza()
-        Me.casetaTextoItem.Visible = False
+        If Not Me._durationPicker.Visible Then Return
+        Me._durationPicker.actualiza()
+        Me._durationPicker.Visible = False
     End Sub
 
     Private Sub OnListMouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lsv_files.MouseUp
@@ -330,43 +326,43 @@ Partial Public Class MainForm
                         ' Columns 2 and 3 use the time editor, column 4 uses the format selector,
                         ' and any other column ends the handler.
                         If column = 2 Or column = 3 Then
-                            If Me.casetaTextoItem.Visible Then
-                                Me.casetaTextoItem.actualiza()
+                            If Me._durationPicker.Visible Then
+                                Me._durationPicker.actualiza()
                             End If
-                            Me.casetaTextoItem.Parent = Me.lista
-                            Me.casetaTextoItem.Left = Me.lista.Left + hit.SubItem.Bounds.Left
-                            Me.casetaTextoItem.Top = Me.lista.Top + hit.SubItem.Bounds.Top - 1
-                            Me.casetaTextoItem.Width = hit.SubItem.Bounds.Width
+                            Me._durationPicker.Parent = Me.lista
+                            Me._durationPicker.Left = Me.lista.Left + hit.SubItem.Bounds.Left
+                            Me._durationPicker.Top = Me.lista.Top + hit.SubItem.Bounds.Top - 1
+                            Me._durationPicker.Width = hit.SubItem.Bounds.Width
                             If column = 2 Then
                                 ' The start time may range from 0 up to one below the current end,
                                 ' so with end 60 it accepts 0 to 59. The last argument is 1 for
                                 ' start and 2 for end.
-                                Me.casetaTextoItem.rango(hit.SubItem.Text, Nothing, Formatter.ParseTime(item.SubItems.Item(3).Text) - 1, column - 1)
+                                Me._durationPicker.rango(hit.SubItem.Text, Nothing, Formatter.ParseTime(item.SubItems.Item(3).Text) - 1, column - 1)
                             Else
                                 ' The end time may range from one past the start up to the maximum
                                 ' kept in the Tag of column 3; with start 10, end 60 and maximum
                                 ' 120 the end accepts 11 to 120.
-                                Me.casetaTextoItem.rango(hit.SubItem.Text, Formatter.ParseTime(item.SubItems.Item(2).Text) + 1, Formatter.ParseTime(CType(item.SubItems.Item(3).Tag, String)), column - 1)
+                                Me._durationPicker.rango(hit.SubItem.Text, Formatter.ParseTime(item.SubItems.Item(2).Text) + 1, Formatter.ParseTime(CType(item.SubItems.Item(3).Tag, String)), column - 1)
                             End If
-                            Me.casetaTextoItem.Visible = True
-                            Me.casetaTextoItem.Focus()
+                            Me._durationPicker.Visible = True
+                            Me._durationPicker.Focus()
                             Exit For
                         ElseIf column = 4 Then
                             ' The selector opens only when the Tag parses above 1; otherwise a
                             ' message is shown.
                             If Val(hit.SubItem.Tag) > 1 Then
-                                If Me.combo.Visible Then
-                                    Me.combo.Visible = False
+                                If Me._audioPicker.Visible Then
+                                    Me._audioPicker.Visible = False
                                 End If
-                                Me.combo.Parent = Me.lista
-                                Me.combo.Left = Me.lista.Left + hit.SubItem.Bounds.Left
-                                Me.combo.Top = Me.lista.Top + hit.SubItem.Bounds.Top
-                                Me.combo.Width = hit.SubItem.Bounds.Width
-                                Me.combo.Height = hit.SubItem.Bounds.Height
+                                Me._audioPicker.Parent = Me.lista
+                                Me._audioPicker.Left = Me.lista.Left + hit.SubItem.Bounds.Left
+                                Me._audioPicker.Top = Me.lista.Top + hit.SubItem.Bounds.Top
+                                Me._audioPicker.Width = hit.SubItem.Bounds.Width
+                                Me._audioPicker.Height = hit.SubItem.Bounds.Height
                                 ' The cell text must be numeric for CInt.
-                                Me.combo.updateStringURL(hit.Item.ToolTipText, CInt(hit.SubItem.Text), hit.Item.Index)
-                                Me.combo.Visible = True
-                                Me.combo.Focus()
+                                Me._audioPicker.ListChannels(hit.Item.ToolTipText, CInt(hit.SubItem.Text), hit.Item.Index)
+                                Me._audioPicker.Visible = True
+                                Me._audioPicker.Focus()
                                 Exit For
                             Else
                                 MsgBox(ResourceStrings.Texts(28), MsgBoxStyle.Information, StringTable.GetString(880250747))
@@ -385,20 +381,20 @@ Partial Public Class MainForm
     ''' Each visible editor gets actualiza before it is hidden.
     ''' </summary>
     Private Sub OnListMouseDownHideEditors(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lsv_files.MouseDown
-        If Me.casetaTextoItem.Visible Then
-            Me.casetaTextoItem.actualiza()
-            Me.casetaTextoItem.Visible = False
+        If Me._durationPicker.Visible Then
+            Me._durationPicker.actualiza()
+            Me._durationPicker.Visible = False
         End If
-        If Me.combo.Visible Then
-            Me.combo.actualiza()
-            Me.combo.Visible = False
+        If Me._audioPicker.Visible Then
+            Me._audioPicker.actualiza()
+            Me._audioPicker.Visible = False
         End If
     End Sub
 
-    Private Sub OnTimeEditorMouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles casetaTextoItem.MouseDown
-        If Me.combo.Visible Then
-            Me.combo.actualiza()
-            Me.combo.Visible = False
+    Private Sub OnTimeEditorMouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles _durationPicker.MouseDown
+        If Me._audioPicker.Visible Then
+            Me._audioPicker.actualiza()
+            Me._audioPicker.Visible = False
         End If
     End Sub
 
@@ -427,7 +423,7 @@ Partial Public Class MainForm
             ' With nothing selected, Item(0) throws and the Catch resets the indicator to
             ' (Nothing, 100, 100).
             If Me.lista.SelectedItems.Item(0) IsNot Nothing Then
-                Me.videoNext.normal_indicator(True)
+                Me._durationControl.normal_indicator(True)
                 ' An open video is closed before the next one is opened.
                 If CType(FileQueue.videoPlayer, VideoShowerLib.Ivideo).isOpen = 1 Then
                     CType(FileQueue.videoPlayer, VideoShowerLib.Ivideo).closeCurrentVideo()
@@ -439,18 +435,18 @@ Partial Public Class MainForm
                 Else
                     CType(FileQueue.videoPlayer, VideoShowerLib.Ivideo).showCurrentVideoAt(Formatter.ParseTime(Me.lista.SelectedItems.Item(0).SubItems.Item(2).Text))
                 End If
-                Me.videoNext.normal_indicator(Formatter.ParseTime(Me.lista.SelectedItems.Item(0).SubItems.Item(2).Text), Formatter.ParseTime(Me.lista.SelectedItems.Item(0).SubItems.Item(3).Text), Formatter.ParseTime(CType(Me.lista.SelectedItems.Item(0).SubItems.Item(3).Tag, String)))
-                Me.videoNext.normal_indicator(False)
+                Me._durationControl.normal_indicator(Formatter.ParseTime(Me.lista.SelectedItems.Item(0).SubItems.Item(2).Text), Formatter.ParseTime(Me.lista.SelectedItems.Item(0).SubItems.Item(3).Text), Formatter.ParseTime(CType(Me.lista.SelectedItems.Item(0).SubItems.Item(3).Tag, String)))
+                Me._durationControl.normal_indicator(False)
             End If
         Catch ex As Exception
-            Me.videoNext.normal_indicator(True)
-            Me.videoNext.normal_indicator(Nothing, 100, 100)
+            Me._durationControl.normal_indicator(True)
+            Me._durationControl.normal_indicator(Nothing, 100, 100)
         End Try
     End Sub
 
     Private Sub StartPlayback(ByVal sender As Object, ByVal e As System.EventArgs)
-        If Me.casetaTextoItem.Visible Then
-            Me.casetaTextoItem.Visible = False
+        If Me._durationPicker.Visible Then
+            Me._durationPicker.Visible = False
         End If
         ' An empty list returns before any state changes.
         If Me.lista.Items.Count = Nothing Then Return
@@ -463,10 +459,10 @@ Partial Public Class MainForm
     End Sub
 
     Private Sub PlayCurrentItem()
-        If hilo IsNot Nothing Then hilo = Nothing
+        If _converter IsNot Nothing Then _converter = Nothing
         ' Each row gets a new Converter, and the WithEvents field moves its handlers to the new
         ' instance.
-        hilo = New Converter
+        _converter = New Converter
 
         Dim elTexto As String = Me.lista.Items.Item(_currentIndex).ToolTipText
         Me.lista.Items.Item(_currentIndex).EnsureVisible()
@@ -477,36 +473,36 @@ Partial Public Class MainForm
         Next
         Me.lista.Items(_currentIndex).Selected = True
 
-        FileQueue.xTime = Formatter.ParseTime(Me.lista.Items.Item(_currentIndex).SubItems.Item(2).Text)
-        FileQueue.yTime = Formatter.ParseTime(Me.lista.Items.Item(_currentIndex).SubItems.Item(3).Text)
+        FileQueue.StartTime = Formatter.ParseTime(Me.lista.Items.Item(_currentIndex).SubItems.Item(2).Text)
+        FileQueue.EndTime = Formatter.ParseTime(Me.lista.Items.Item(_currentIndex).SubItems.Item(3).Text)
         ' The maximum time is kept in the Tag of column 3, not in its text.
         FileQueue.maxTime = Formatter.ParseTime(CType(Me.lista.Items.Item(_currentIndex).SubItems.Item(3).Tag, String))
         ' Column 4 text and Tag must convert to Long, or the conversion throws.
-        FileQueue.tamaño = CType(Me.lista.Items.Item(_currentIndex).SubItems.Item(4).Text, Long)
-        FileQueue.tamañoOriginal = CType(Me.lista.Items.Item(_currentIndex).SubItems.Item(4).Tag, Long)
+        FileQueue.Channels = CType(Me.lista.Items.Item(_currentIndex).SubItems.Item(4).Text, Long)
+        FileQueue.SourceChannels = CType(Me.lista.Items.Item(_currentIndex).SubItems.Item(4).Tag, Long)
 
-        hilo.fichero = elTexto
+        _converter.SourceFile = elTexto
         ' The output name is built from Formatter.moveString of the source path, the base name and
         ' the extension of EncodingProfile as it stands when the row starts.
         Dim nombre As String = Formatter.moveString(elTexto) + Path.GetFileNameWithoutExtension(elTexto) + EncodingProfile.extension()
-        hilo.ficheroCreado = nombre
-        hilo.caso()
+        _converter.OutputFile = nombre
+        _converter.Start()
     End Sub
 
-    Private Sub UpdateProgress() Handles hilo.ProgressChanged
+    Private Sub UpdateProgress() Handles _converter.ProgressChanged
         ' A failure partway through skips only the remaining statements, and the update is
         ' attempted again on the next call.
         On Error Resume Next
 
-        If hilo Is Nothing Then Return
+        If _converter Is Nothing Then Return
 
         ' While this is True, list clicks, keys, drops and play are ignored.
         _isScanning = True
         ' The bar for row i is stored at index i + 1.
-        Me.ItemProgressBars(_currentIndex + 1).Progress(CInt(hilo.progreso))
+        Me.ItemProgressBars(_currentIndex + 1).Progress(CInt(_converter.Percent))
 
-        Me.labelEstado.Text = ResourceStrings.Texts(29) & StringTable.GetString(880249723) & Formatter.FormatTime(hilo.isVideoDuration) & StringTable.GetString(880255427) & hilo.isDuracion.ToString & StringTable.GetString(880255436)
-        Me.labelTime.Text = ResourceStrings.Texts(21) & StringTable.GetString(880249723) & Formatter.FormatTime(CInt(hilo.isProgresoTime))
+        Me.labelEstado.Text = ResourceStrings.Texts(29) & StringTable.GetString(880249723) & Formatter.FormatTime(_converter.VideoDuration) & StringTable.GetString(880255427) & _converter.Duration.ToString & StringTable.GetString(880255436)
+        Me.labelTime.Text = ResourceStrings.Texts(21) & StringTable.GetString(880249723) & Formatter.FormatTime(CInt(_converter.ProgressTime))
         Dim img As Bitmap = ImageResources.GetBitmap08()
         Dim ch As System.Drawing.Graphics = System.Drawing.Graphics.FromImage(img)
         Dim re As Rectangle
@@ -514,7 +510,7 @@ Partial Public Class MainForm
         re.Y = Nothing
         ' The overlay width follows the percentage. With a 200 px image at 35 percent, 70 px are
         ' covered.
-        re.Width = img.Width / 100 * hilo.progreso
+        re.Width = img.Width / 100 * _converter.Percent
         re.Height = img.Height
         ' An alpha of 70 keeps the image visible under the fill.
         Dim col As System.Drawing.Color = System.Drawing.Color.FromArgb(70, System.Drawing.Color.GreenYellow)
@@ -527,7 +523,7 @@ Partial Public Class MainForm
         replaced.Dispose()
     End Sub
 
-    Private Sub ShowProgress() Handles hilo.Started
+    Private Sub ShowProgress() Handles _converter.Started
         _isScanning = True
         Me.progreso.Visible = True
         Me.ItemProgressBars(_currentIndex + 1).BarColor(ActiveColor)
@@ -535,7 +531,7 @@ Partial Public Class MainForm
         Application.DoEvents()
     End Sub
 
-    Private Sub OnProgressStep() Handles hilo.Completed
+    Private Sub OnProgressStep() Handles _converter.Completed
         CompleteCurrentItem()
     End Sub
 
@@ -557,7 +553,7 @@ Partial Public Class MainForm
         Dim replaced As Image = Me.progreso.BackgroundImage
         Me.progreso.BackgroundImage = img
         replaced.Dispose()
-        Me.videoNext.Visible = True
+        Me._durationControl.Visible = True
         Application.DoEvents()
         ' The last row re-enables the controls. With _autoAdvance False the next row starts; with
         ' True the queue stops after the current row.

@@ -131,9 +131,9 @@ Partial Public Class MainForm
   ''' </summary>
   Friend WithEvents _actionTimer As System.Windows.Forms.Timer
 
-  Friend WithEvents _durationPicker As TimeEditor
-  Friend WithEvents _durationControl As VideoPreview
-  Friend WithEvents _audioPicker As FormatSelector
+  Friend WithEvents _durationPicker As New TimeEditor With {.Visible = False}
+  Friend WithEvents _durationControl As New VideoPreview With {.Dock = DockStyle.Fill}
+  Friend WithEvents _audioPicker As New FormatSelector With {.Visible = False}
 
   ''' <summary>
   ''' Other names the form's parts give the designer's controls and the editors; New() points
@@ -146,7 +146,6 @@ Partial Public Class MainForm
   Private ImageList2 As ImageList
   Private FolderBrowser As FolderBrowserDialog
   Private SameFolderCheckBox As CheckBox
-  Private RangeSlider As VideoPreview
   ''' <summary>
   ''' The array starts as Nothing. It has to be allocated and sized before any element is read or
   ''' assigned.
@@ -217,8 +216,7 @@ Partial Public Class MainForm
         labelTime = lb_duration
         progreso = tlp_target
         SameFolderCheckBox = ckb_same_dir
-        panel_middle.Controls.Add(videoNext)
-        RangeSlider = videoNext
+        panel_middle.Controls.Add(_durationControl)
     End Sub
 
     ''' <summary>
@@ -241,8 +239,8 @@ Partial Public Class MainForm
     ''' Hides both cell editors.
     ''' </summary>
     Friend Sub cierra_caseta()
-        casetaTextoItem.Visible = False
-        combo.Visible = False
+        _durationPicker.Visible = False
+        _audioPicker.Visible = False
     End Sub
 
     ''' <summary>

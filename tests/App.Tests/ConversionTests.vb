@@ -80,7 +80,7 @@ Public Class ConversionTests
             My.Forms.SettingsForm.OkButton.PerformClick()
             Drop(form, first, second)
             Convert(form, New HashSet(Of String))
-            Assert.Equal(second, form.hilo.fichero)
+            Assert.Equal(second, form._converter.SourceFile)
             Assert.All(form.lsv_files.Controls.OfType(Of ColorProgressBar)(), Sub(bar) Assert.Equal(Color.FromArgb(120, 255, 0, 0), bar.PbColor))
             Assert.Contains("nosuchcodec", AppState.InfoText)
         End Using
@@ -98,12 +98,12 @@ Public Class ConversionTests
             Pump(Function() form.tlp_target.Visible)
             Drop(form, other)
             Assert.Equal(2, form.lsv_files.Items.Count)
-            Dim converter As Converter = form.hilo
+            Dim converter As Converter = form._converter
             Assert.True(converter.IsBusy)
             form.btn_stop.PerformClick()
             Pump(Function() form.ToolButton1.Enabled AndAlso Not converter.IsBusy, 10)
             Pump(Function() Not form.tlp_target.Visible)
-            Assert.Same(converter, form.hilo)
+            Assert.Same(converter, form._converter)
             Assert.False(IO.File.Exists(IO.Path.Combine(Folder, "other.ts")))
         End Using
     End Sub

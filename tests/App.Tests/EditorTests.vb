@@ -22,23 +22,23 @@ Public Class EditorTests
             Dim row As ListViewItem = AddRow(form, MakeClip("edit.mp4", 10), "00:00:00", "00:00:10")
             row.Selected = True
             Raise(form.lsv_files, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 5, form.lsv_files.ClientSize.Height - 5, 0))
-            Assert.False(form.casetaTextoItem.Visible)
+            Assert.False(form._durationPicker.Visible)
             ClickCell(form, 0, 2)
-            Assert.True(form.casetaTextoItem.Visible)
-            form.casetaTextoItem.Text = "00:00:04"
+            Assert.True(form._durationPicker.Visible)
+            form._durationPicker.Text = "00:00:04"
             LeaveEditor(form)
-            Assert.False(form.casetaTextoItem.Visible)
+            Assert.False(form._durationPicker.Visible)
             Assert.Equal("00:00:04", row.SubItems(2).Text)
             Dim video As VideoShowerLib.Video = CType(AppState.Video, VideoShowerLib.Video)
             Assert.Equal(row.ToolTipText, video.FileName)
             Assert.Equal(4, video.Position)
-            Using picture As New Bitmap(form.videoNext.Width, form.videoNext.Height)
-                form.videoNext.DrawToBitmap(picture, New Rectangle(Point.Empty, picture.Size))
+            Using picture As New Bitmap(form._durationControl.Width, form._durationControl.Height)
+                form._durationControl.DrawToBitmap(picture, New Rectangle(Point.Empty, picture.Size))
                 Assert.NotEqual(Color.Black.ToArgb(), picture.GetPixel(CInt(4 * (picture.Width - 1) / 10), 1).ToArgb())
                 Assert.Equal(Color.Black.ToArgb(), picture.GetPixel(CInt(2 * (picture.Width - 1) / 10), 1).ToArgb())
             End Using
             ClickCell(form, 0, 2)
-            form.casetaTextoItem.Text = "00:00:30"
+            form._durationPicker.Text = "00:00:30"
             LeaveEditor(form)
             Assert.Equal("00:00:09", row.SubItems(2).Text)
         End Using
@@ -53,7 +53,7 @@ Public Class EditorTests
             Dim video As VideoShowerLib.Video = CType(AppState.Video, VideoShowerLib.Video)
             Assert.Equal(row.ToolTipText, video.FileName)
             Assert.Equal(3, video.Position)
-            Dim preview As VideoPreview = form.videoNext
+            Dim preview As VideoPreview = form._durationControl
             Dim last As Integer = preview.ClientSize.Width - 1
             Raise(preview, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, last, 5, 0))
             Raise(preview, "OnMouseMove", New MouseEventArgs(MouseButtons.Left, 0, CInt(6 * last / 10), 5, 0))
@@ -73,12 +73,12 @@ Public Class EditorTests
             Assert.Contains(ResourceStrings.Texts(28), Dialogs(Sub() ClickCell(form, 0, 4)).Single())
             row.SubItems(4).Tag = 2
             ClickCell(form, 0, 4)
-            Assert.True(form.combo.Visible)
-            Assert.Equal({1, 2}, form.combo.Items.Cast(Of Integer)())
-            form.combo.SelectedIndex = 0
-            Raise(form.combo, "OnSelectionChangeCommitted", EventArgs.Empty)
+            Assert.True(form._audioPicker.Visible)
+            Assert.Equal({1, 2}, form._audioPicker.Items.Cast(Of Integer)())
+            form._audioPicker.SelectedIndex = 0
+            Raise(form._audioPicker, "OnSelectionChangeCommitted", EventArgs.Empty)
             Assert.Equal("1", row.SubItems(4).Text)
-            Assert.False(form.combo.Visible)
+            Assert.False(form._audioPicker.Visible)
             form.ToolButton1.PerformClick()
             Pump(Function() form.ToolButton1.Enabled)
             Dim streams As String = Probe(IO.Path.Combine(Folder, "stereo.avi"))
