@@ -1,7 +1,7 @@
 Namespace VideoConverter
 ''' <summary>
 ''' Dialog that reads each queued file on a worker thread, adds one row per file to
-''' MainForm.ListView1, and closes itself when the loop ends.
+''' MainForm.lsv_files, and closes itself when the loop ends.
 ''' </summary>
 Public Class Adder
 
@@ -176,11 +176,11 @@ Public Class Adder
                 MyItem.SubItems.Add(newSubitem_log)
 
                 ' Items.Count - 1 below is only this row while the add stays right before it.
-                MainForm.ListView1.Items.Add(MyItem)
+                MainForm.lsv_files.Items.Add(MyItem)
 
 
                 'aggiunga le barre 
-                MainForm.ListView_AddProgressBar(MainForm.ListView1, MainForm.ListView1.Items.Count - 1, 6, MyPb)
+                MainForm.ListView_AddProgressBar(MainForm.lsv_files, MainForm.lsv_files.Items.Count - 1, 6, MyPb)
 
                 Application.DoEvents()
 

@@ -7,8 +7,8 @@ Partial Public Class MainForm
 #Region "ListBox DrawItem"
 
     ''' <summary>
-    ''' Draws one row of ListBox1. The row index selects three things that must stay in step: the
-    ''' text in _fileTable, the icon in ImageList2, and the settings section and EncodingProfile
+    ''' Draws one row of cbb_profile. The row index selects three things that must stay in step: the
+    ''' text in _fileTable, the icon in img_main, and the settings section and EncodingProfile
     ''' defaults method in the Select below. Rows 0 to 14 get a video and audio summary, and rows 15
     ''' and 16 an audio-only one. Any higher index reads no settings and leaves the summary Nothing.
     ''' </summary>
@@ -17,9 +17,9 @@ Partial Public Class MainForm
         Try
 
             ' Windows Forms can raise DrawItem with Index -1, for example to paint focus on an
-            ' empty list. Leaving here keeps -1 from reaching _fileTable and ImageList2.
+            ' empty list. Leaving here keeps -1 from reaching _fileTable and img_main.
             If e.Index < 0 Then Exit Sub
-            ' _fileTable, ImageList2 and the Case numbers are all indexed by e.Index. Reordering,
+            ' _fileTable, img_main and the Case numbers are all indexed by e.Index. Reordering,
             ' inserting or removing a profile means changing all three together, or rows show
             ' another profile's icon or summary.
             Dim text As String = CStr(_fileTable(e.Index))
@@ -34,16 +34,16 @@ Partial Public Class MainForm
             Dim mutedFont As New Font(StringTable.jy(880250091), 8)
             ' myImage is used only to size the row. The branches below fetch the same image again
             ' for drawing.
-            Dim myImage As Image = ImageList2.Images(e.Index)
+            Dim myImage As Image = img_main.Images(e.Index)
 
-            If ListBox1.DrawMode = Windows.Forms.DrawMode.OwnerDrawFixed Then
+            If cbb_profile.DrawMode = Windows.Forms.DrawMode.OwnerDrawFixed Then
                 ' Example: a 32 px icon and a 15 px text height give Max(32, 15) * 1.05 = 33.6.
                 ' Assigning that Single to the Integer ItemHeight rounds it to 34. The 5% adds a
                 ' little space between rows.
-                Dim height As Single = Math.Max(myImage.Height, e.Graphics.MeasureString(text, ListBox1.Font).Height) * 1.05
+                Dim height As Single = Math.Max(myImage.Height, e.Graphics.MeasureString(text, cbb_profile.Font).Height) * 1.05
                 ' ListBox accepts an ItemHeight of at most 255. A taller icon makes this
                 ' assignment throw, and the Catch at the end then leaves the row undrawn.
-                ListBox1.ItemHeight = height
+                cbb_profile.ItemHeight = height
             End If
 
             ' The result chooses between the selected style, with no summary, and the unselected
@@ -54,19 +54,19 @@ Partial Public Class MainForm
                 ' The blue fill covers the full row bounds before the icon and text go on top.
                 ' Without it, earlier content would show through.
                 g.FillRectangle(selected, e.Bounds)
-                Dim newImage As Image = ImageList2.Images(e.Index)
+                Dim newImage As Image = img_main.Images(e.Index)
                 ' The icon is always drawn at x = 5 and centred vertically with integer division.
                 ' Example: a 34 px row and a 32 px icon give Top + (34 - 32) \ 2 = Top + 1.
                 g.DrawImage(newImage, 5, e.Bounds.Top + (e.Bounds.Height - newImage.Height) \ 2)
                 ' A selected row shows only the name, in white on blue, at the row top in the
                 ' list's own font. The settings summary is drawn only for unselected rows.
-                g.DrawString(text, ListBox1.Font, nonSelected, e.Bounds.Left + newImage.Width + 5, e.Bounds.Top)
+                g.DrawString(text, cbb_profile.Font, nonSelected, e.Bounds.Left + newImage.Width + 5, e.Bounds.Top)
                 newImage.Dispose()
             Else
                 ' The white fill clears the full row, including any blue left from when the row
                 ' was selected.
                 g.FillRectangle(nonSelected, e.Bounds)
-                Dim newImage As Image = ImageList2.Images(e.Index)
+                Dim newImage As Image = img_main.Images(e.Index)
                 g.DrawImage(newImage, 5, e.Bounds.Top + (e.Bounds.Height - newImage.Height) \ 2)
                 ' The name sits 3 px below the row top in bold 10 pt, and the summary sits
                 ' 17 px below it in 8 pt. Both start 5 px past the icon's right edge, so a wider

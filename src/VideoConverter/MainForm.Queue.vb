@@ -174,31 +174,29 @@ Partial Public Class MainForm
             Case StringTable.GetString(880256105)
                 EncodingProfile.ApplyFormat18()
         End Select
-        Dim setting1 As String = MessageHelper.ReadSetting(caracteristicas.Text & StringTable.GetString(880257944), StringTable.GetString(880258046), String.Empty)
-        Dim setting2 As String = MessageHelper.ReadSetting(caracteristicas.Text & StringTable.GetString(880257944), StringTable.GetString(880257999), String.Empty)
-        Dim setting3 As String = MessageHelper.ReadSetting(caracteristicas.Text & StringTable.GetString(880257944), StringTable.GetString(880258015), String.Empty)
-        Dim setting4 As String = MessageHelper.ReadSetting(caracteristicas.Text & StringTable.GetString(880257944), StringTable.GetString(880257585), String.Empty)
-        Dim setting5 As String = MessageHelper.ReadSetting(caracteristicas.Text & StringTable.GetString(880257944), StringTable.GetString(880257536), String.Empty)
-        Dim setting6 As String = MessageHelper.ReadSetting(caracteristicas.Text & StringTable.GetString(880257944), StringTable.GetString(880257555), String.Empty)
-        Dim setting7 As String = MessageHelper.ReadSetting(caracteristicas.Text & StringTable.GetString(880257944), StringTable.GetString(880257636), String.Empty)
-        Dim setting8 As String = MessageHelper.ReadSetting(caracteristicas.Text & StringTable.GetString(880257944), StringTable.GetString(880257657), String.Empty)
-        Dim setting9 As String = MessageHelper.ReadSetting(caracteristicas.Text & StringTable.GetString(880257944), StringTable.GetString(880257612), String.Empty)
+        Dim savedContainer As String = MessageHelper.ReadSetting(caracteristicas.Text & StringTable.GetString(880257944), StringTable.GetString(880258046), String.Empty)
+        Dim savedFrameSize As String = MessageHelper.ReadSetting(caracteristicas.Text & StringTable.GetString(880257944), StringTable.GetString(880257999), String.Empty)
+        Dim savedAspectRatio As String = MessageHelper.ReadSetting(caracteristicas.Text & StringTable.GetString(880257944), StringTable.GetString(880258015), String.Empty)
+        Dim savedFrameRate As String = MessageHelper.ReadSetting(caracteristicas.Text & StringTable.GetString(880257944), StringTable.GetString(880257585), String.Empty)
+        Dim savedVideoBitrate As String = MessageHelper.ReadSetting(caracteristicas.Text & StringTable.GetString(880257944), StringTable.GetString(880257536), String.Empty)
+        Dim savedVideoCodec As String = MessageHelper.ReadSetting(caracteristicas.Text & StringTable.GetString(880257944), StringTable.GetString(880257555), String.Empty)
+        Dim savedAudioCodec As String = MessageHelper.ReadSetting(caracteristicas.Text & StringTable.GetString(880257944), StringTable.GetString(880257636), String.Empty)
+        Dim savedAudioChannels As String = MessageHelper.ReadSetting(caracteristicas.Text & StringTable.GetString(880257944), StringTable.GetString(880257657), String.Empty)
+        Dim savedAudioBitrate As String = MessageHelper.ReadSetting(caracteristicas.Text & StringTable.GetString(880257944), StringTable.GetString(880257612), String.Empty)
 
         ' Saved values only override what the ApplyFormat call above has just set, so the Select
         ' Case must stay first. An empty string means nothing was saved for that key.
-        If setting1 <> String.Empty Then EncodingProfile.Container = setting1
-        If setting6 <> String.Empty Then EncodingProfile.VideoCodec = setting6
-        ' The keys do not map to fields in numeric order: setting6 feeds VideoCodec and setting2
-        ' feeds FrameSize, so match each key, not its position.
-        If setting2 <> String.Empty Then EncodingProfile.FrameSize = setting2
-        If setting3 <> String.Empty Then EncodingProfile.AspectRatio = setting3
-        If setting4 <> String.Empty Then EncodingProfile.FrameRate = setting4
-        If setting7 <> String.Empty Then EncodingProfile.AudioCodec = setting7
-        If setting8 <> String.Empty Then EncodingProfile.AudioChannels = setting8
+        If savedContainer <> String.Empty Then EncodingProfile.Container = savedContainer
+        If savedVideoCodec <> String.Empty Then EncodingProfile.VideoCodec = savedVideoCodec
+        If savedFrameSize <> String.Empty Then EncodingProfile.FrameSize = savedFrameSize
+        If savedAspectRatio <> String.Empty Then EncodingProfile.AspectRatio = savedAspectRatio
+        If savedFrameRate <> String.Empty Then EncodingProfile.FrameRate = savedFrameRate
+        If savedAudioCodec <> String.Empty Then EncodingProfile.AudioCodec = savedAudioCodec
+        If savedAudioChannels <> String.Empty Then EncodingProfile.AudioChannels = savedAudioChannels
         ' Val reads only the leading number, so "12abc" gives 12 and text without a number gives
         ' 0.
-        If setting5 <> String.Empty Then EncodingProfile.VideoBitrate = Val(setting5)
-        If setting9 <> String.Empty Then EncodingProfile.AudioBitrate = Val(setting9)
+        If savedVideoBitrate <> String.Empty Then EncodingProfile.VideoBitrate = Val(savedVideoBitrate)
+        If savedAudioBitrate <> String.Empty Then EncodingProfile.AudioBitrate = Val(savedAudioBitrate)
 
         ' The uppercased format is saved under a fixed key after its settings are applied.
         MessageHelper.WriteSetting(StringTable.GetString(880257944), StringTable.GetString(880258023), caracteristicas.Text.ToUpper)

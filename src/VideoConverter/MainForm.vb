@@ -136,14 +136,11 @@ Partial Public Class MainForm
   Friend WithEvents _audioPicker As New FormatSelector With {.Visible = False}
 
   ''' <summary>
-  ''' Other names the form's parts give the designer's controls and the editors; New() points
-  ''' each at the one control it stands for.
+  ''' Other names the form's parts give the designer's controls; New() points each at the one
+  ''' control it stands for.
   ''' </summary>
-  Friend ListView1 As ListView
   Private FileListView As ListView
-  Private ListBox1 As ComboBox
   Private FormatComboBox As ComboBox
-  Private ImageList2 As ImageList
   Private FolderBrowser As FolderBrowserDialog
   Private SameFolderCheckBox As CheckBox
   ''' <summary>
@@ -204,12 +201,9 @@ Partial Public Class MainForm
         InitializeComponent()
         lista = lsv_files
         FileListView = lsv_files
-        ListView1 = lsv_files
         caracteristicas = cbb_profile
-        ListBox1 = cbb_profile
         FormatComboBox = cbb_profile
         icons = img_main
-        ImageList2 = img_main
         dialogoAbrir = dlg_loadvid
         FolderBrowser = dlg_output
         labelEstado = lb_jobprogress
