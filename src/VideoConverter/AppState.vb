@@ -8,7 +8,7 @@ Friend NotInheritable Class AppState
     Friend Shared InfoText As String = String.Empty
     Friend Shared SameFolder As Boolean
     Friend Shared OutputFolder As String = String.Empty
-    Friend Shared OptionEnabled As Boolean
+    Friend Shared ShutdownWhenDone As Boolean
     Friend Shared MaxFiles As Integer = 10
     Friend Shared ScrollPosition As Integer
 

@@ -30,7 +30,7 @@ Partial Public Class MainForm
         Try
             ' Without a current task the click does nothing and the flag keeps its value.
             If _converter IsNot Nothing Then
-                _autoAdvance = True
+                _stopAfterCurrent = True
                 If _converter.IsBusy = True Then
                     CompleteCurrentItem()
                 End If
@@ -42,19 +42,19 @@ Partial Public Class MainForm
 
 
     Private Sub OnReloadClick(ByVal sender As Object, ByVal e As EventArgs)
-        ResetPreviews()
+        ResetQueue()
     End Sub
 
     ''' <summary>
     ''' Returns the form to its empty state: removes every row and its progress bar, blanks the
     ''' video preview, restores the default labels and image, and resets the range slider.
     ''' </summary>
-    Private Sub ResetPreviews()
+    Private Sub ResetQueue()
         ' A call from another thread is marshalled onto the list view's thread with Invoke, which
         ' waits until the reset has finished there. Exit Sub keeps the calling thread from running
         ' the body a second time.
         If FileListView.InvokeRequired Then
-            FileListView.Invoke(New RefreshDelegate(AddressOf ResetPreviews))
+            FileListView.Invoke(New RefreshDelegate(AddressOf ResetQueue))
             Exit Sub
         End If
         ' From here on, any runtime error is passed over and the next statement still runs, so one
@@ -90,7 +90,7 @@ Partial Public Class MainForm
     End Sub
 
     Private Sub OnStartClick(ByVal sender As Object, ByVal e As EventArgs) Handles ToolButton1.Click, MenuItem06.Click
-        StartPlayback(sender, e)
+        StartConversion(sender, e)
     End Sub
 
     Private Sub OnOpenInfoClick(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem09.Click
@@ -106,7 +106,7 @@ Partial Public Class MainForm
     ''' The choice is persisted as one of two fixed values. The folder text box and browse button
     ''' follow the check box, so the output folder can be edited only while SameFolder is off.
     ''' </summary>
-    Private Sub OnToggleOptionChanged(ByVal sender As Object, ByVal e As EventArgs) Handles ckb_same_dir.CheckedChanged
+    Private Sub OnSameFolderChanged(ByVal sender As Object, ByVal e As EventArgs) Handles ckb_same_dir.CheckedChanged
         AppState.SameFolder = SameFolderCheckBox.Checked
         If AppState.SameFolder = True Then
             MessageHelper.WriteSetting(StringTable.GetString(880255448), StringTable.GetString(880255017), StringTable.GetString(880249054))
@@ -152,8 +152,8 @@ Partial Public Class MainForm
     ''' <summary>
     ''' Kept only in AppState; unlike SameFolder, this option is not written to settings here.
     ''' </summary>
-    Private Sub OnOptionCheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles ckb_shutdown.CheckedChanged
-        AppState.OptionEnabled = ckb_shutdown.Checked
+    Private Sub OnShutdownChanged(ByVal sender As Object, ByVal e As EventArgs) Handles ckb_shutdown.CheckedChanged
+        AppState.ShutdownWhenDone = ckb_shutdown.Checked
     End Sub
 
     ''' <summary>
@@ -901,7 +901,7 @@ Partial Public Class MainForm
     Private Delegate Sub NoArgAction()
 
     ''' <summary>
-    ''' Matches the signature of ResetPreviews so that method can be passed to Invoke.
+    ''' Matches the signature of ResetQueue so that method can be passed to Invoke.
     ''' </summary>
     Private Delegate Sub RefreshDelegate()
 

@@ -257,7 +257,7 @@ Partial Public Class MainForm
 
     Private Sub OnListDragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles lsv_files.DragDrop
         ' Drops are ignored while a conversion is running.
-        If _isScanning Then Return
+        If _isConverting Then Return
         Dim files As String() = e.Data.GetData(DataFormats.FileDrop)
         FileQueue.filesSelected.Clear()
         For cont As Long = 0 To files.GetUpperBound(0)
@@ -275,7 +275,7 @@ Partial Public Class MainForm
     End Sub
 
     Private Sub OnListDragEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles lsv_files.DragEnter
-        If _isScanning Then Return
+        If _isConverting Then Return
         If e.Data.GetDataPresent(DataFormats.FileDrop) Then
             ' Only file drops are accepted, and only as a copy.
             e.Effect = DragDropEffects.Copy
@@ -285,7 +285,7 @@ Partial Public Class MainForm
     End Sub
 
     Private Sub OnListKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles lsv_files.KeyDown
-        If _isScanning Then Return
+        If _isConverting Then Return
         ' Comparison binds tighter than And, so this is Ctrl held together with the A key.
         If e.Control And e.KeyCode = Keys.A Then
             For i As Integer = Nothing To Me.lista.Items.Count - 1
@@ -308,7 +308,7 @@ Partial Public Class MainForm
     End Sub
 
     Private Sub OnListMouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lsv_files.MouseUp
-        If _isScanning Then Return
+        If _isConverting Then Return
         Dim subIndex As Integer
         Dim hit As ListViewHitTestInfo = Me.lista.HitTest(e.X, e.Y)
         If hit.SubItem Is Nothing Then Return
@@ -414,7 +414,7 @@ Partial Public Class MainForm
     End Sub
 
     Private Sub OnPlayClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItem08.Click
-        If _isScanning Then Return
+        If _isConverting Then Return
         cierra_caseta()
         CType(FileQueue.videoPlayer, VideoShowerLib.Ivideo).blankScreen()
         Try
@@ -442,7 +442,7 @@ Partial Public Class MainForm
         End Try
     End Sub
 
-    Private Sub StartPlayback(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub StartConversion(ByVal sender As Object, ByVal e As System.EventArgs)
         If Me._durationPicker.Visible Then
             Me._durationPicker.Visible = False
         End If
@@ -452,11 +452,11 @@ Partial Public Class MainForm
         ' The controls stay disabled until CompleteCurrentItem reaches the end of the queue.
         SetControlsEnabled(False)
         ' False lets CompleteCurrentItem move on to each following row.
-        _autoAdvance = False
-        PlayCurrentItem()
+        _stopAfterCurrent = False
+        ConvertCurrentItem()
     End Sub
 
-    Private Sub PlayCurrentItem()
+    Private Sub ConvertCurrentItem()
         If _converter IsNot Nothing Then _converter = Nothing
         ' Each row gets a new Converter, and the WithEvents field moves its handlers to the new
         ' instance.
@@ -495,7 +495,7 @@ Partial Public Class MainForm
         If _converter Is Nothing Then Return
 
         ' While this is True, list clicks, keys, drops and play are ignored.
-        _isScanning = True
+        _isConverting = True
         ' The bar for row i is stored at index i + 1.
         Me.ItemProgressBars(_currentIndex + 1).Progress(CInt(_converter.Percent))
 
@@ -522,19 +522,19 @@ Partial Public Class MainForm
     End Sub
 
     Private Sub ShowProgress() Handles _converter.Started
-        _isScanning = True
+        _isConverting = True
         Me.progreso.Visible = True
         Me.ItemProgressBars(_currentIndex + 1).BarColor(ActiveColor)
         ' DoEvents lets the panel and bar repaint before work continues.
         Application.DoEvents()
     End Sub
 
-    Private Sub OnProgressStep() Handles _converter.Completed
+    Private Sub OnConversionCompleted() Handles _converter.Completed
         CompleteCurrentItem()
     End Sub
 
     Private Sub CompleteCurrentItem()
-        _isScanning = False
+        _isConverting = False
         Me.progreso.Visible = False
         ' Progress at or above 40 counts as finished, so the bar is filled to 100 and shown in
         ' DoneColor; 39 keeps its value and takes IdleColor instead.
@@ -553,16 +553,16 @@ Partial Public Class MainForm
         replaced.Dispose()
         Me._durationControl.Visible = True
         Application.DoEvents()
-        ' The last row re-enables the controls. With _autoAdvance False the next row starts; with
+        ' The last row re-enables the controls. With _stopAfterCurrent False the next row starts; with
         ' True the queue stops after the current row.
         If _currentIndex = Me.lista.Items.Count - 1 Then
             SetControlsEnabled(True)
         Else
-            If _autoAdvance Then
+            If _stopAfterCurrent Then
                 SetControlsEnabled(True)
             Else
                 _currentIndex = _currentIndex + 1
-                PlayCurrentItem()
+                ConvertCurrentItem()
             End If
         End If
         Application.DoEvents()

@@ -182,8 +182,8 @@ Partial Public Class MainForm
   ''' This starts at 0, so the first item is used until the value is changed.
   ''' </summary>
   Private _currentIndex As Integer = 0
-  Private _autoAdvance As Boolean = False
-  Private _isScanning As Boolean = False
+  Private _stopAfterCurrent As Boolean = False
+  Private _isConverting As Boolean = False
   ''' <summary>
   ''' This Hashtable is non-generic, so keys and values are typed as Object. Reading a key that is
   ''' not present returns Nothing instead of throwing, so callers must check for Nothing before
