@@ -21,15 +21,14 @@ Public Class Adder
     Dim continue_queue As Boolean 'indica se continuare o meno ad aggiungere file
     Dim in_procedure As Boolean 'indica se siamo in procedura o teminata
     ''' <summary>
-    ''' These fields carry one file's data from AddFile to ItemAdd. ItemAdd runs through Invoke,
-    ''' which blocks the worker until the row is built, so the next file cannot overwrite them
-    ''' midway.
+    ''' m_duration and m_size carry one file's data from AddFile to ItemAdd. ItemAdd runs through
+    ''' Invoke, which blocks the worker until the row is built, so the next file cannot overwrite
+    ''' them midway.
     ''' </summary>
-    Dim v_buff_size As String  'durata
     Dim m_size As String  'misure
 
     'Indica la presenza di sottotitoli
-    Dim MyPb As Boolean = False
+    Dim m_subtitles As Boolean = False
     Dim m_noVideo As Boolean = False  'indica se il file non ha traccia video
     ''' <summary>
     ''' Kept between files. A file without an audio channel value leaves 0 here, not 1.
@@ -112,7 +111,7 @@ Public Class Adder
 
 
     ''' <summary>
-    ''' Subitems are positional: 0 blank, 1 name, 2 percent, 3 duration, 4 channels, 5 size, 6 log.
+    ''' Subitems are positional: 0 blank, 1 name, 2 start, 3 duration, 4 channels, 5 size, 6 log.
     ''' Reordering them shifts the 6 passed to ListView_AddProgressBar.
     ''' </summary>
     Private Sub ItemAdd()
@@ -125,9 +124,9 @@ Public Class Adder
 
             Try
 
-                ' A duration equal to the percent placeholder text refuses the row and reports it
-                ' through the message box below.
-                If v_buff_size = StringTable.jy(880248978) Then Throw New Exception(StringTable.jy(880249057))
+                ' A duration equal to the text a new row's start cell gets refuses the row and
+                ' reports it through the message box below.
+                If m_duration = StringTable.jy(880248978) Then Throw New Exception(StringTable.jy(880249057))
                 Dim MyItem As New ListViewItem
                 MyItem.UseItemStyleForSubItems = False
                 MyItem.Checked = True
@@ -140,36 +139,36 @@ Public Class Adder
 
                 MyItem.ToolTipText = videoFile
 
-                Dim newSubitem_duration As New ListViewItem.ListViewSubItem
-                newSubitem_duration.Text = IO.Path.GetFileName(videoFile)
-                MyItem.SubItems.Add(newSubitem_duration)
+                Dim newSubitem_name As New ListViewItem.ListViewSubItem
+                newSubitem_name.Text = IO.Path.GetFileName(videoFile)
+                MyItem.SubItems.Add(newSubitem_name)
 
-                Dim newSubitem_percent As New ListViewItem.ListViewSubItem
-                newSubitem_percent.ForeColor = Color.Green
-                newSubitem_percent.Text = StringTable.jy(880248978)
-                MyItem.SubItems.Add(newSubitem_percent)
+                Dim newSubitem_start As New ListViewItem.ListViewSubItem
+                newSubitem_start.ForeColor = Color.Green
+                newSubitem_start.Text = StringTable.jy(880248978)
+                MyItem.SubItems.Add(newSubitem_start)
 
                 'Durata
-                Dim newSubitem_output As New ListViewItem.ListViewSubItem
-                newSubitem_output.ForeColor = Color.Green
-                newSubitem_output.Text = v_buff_size
-                newSubitem_output.Tag = v_buff_size
-                MyItem.SubItems.Add(newSubitem_output)
+                Dim newSubitem_duration As New ListViewItem.ListViewSubItem
+                newSubitem_duration.ForeColor = Color.Green
+                newSubitem_duration.Text = m_duration
+                newSubitem_duration.Tag = m_duration
+                MyItem.SubItems.Add(newSubitem_duration)
 
                 'Canali audio
-                Dim newSubitem_time As New ListViewItem.ListViewSubItem
-                newSubitem_time.Text = StringTable.jy(880249054)
+                Dim newSubitem_channels As New ListViewItem.ListViewSubItem
+                newSubitem_channels.Text = StringTable.jy(880249054)
                 If m_channel > 1 Then
-                    newSubitem_time.ForeColor = Color.Green
+                    newSubitem_channels.ForeColor = Color.Green
                 End If
                 ' The text is fixed, so the channel count survives only in Tag, as an Integer.
-                newSubitem_time.Tag = m_channel  'trucco per salvare il N dei canali di quella traccia
-                MyItem.SubItems.Add(newSubitem_time)
+                newSubitem_channels.Tag = m_channel  'trucco per salvare il N dei canali di quella traccia
+                MyItem.SubItems.Add(newSubitem_channels)
 
                 'Misure
-                Dim newSubitem_avi_output As New ListViewItem.ListViewSubItem
-                newSubitem_avi_output.Text = m_size
-                MyItem.SubItems.Add(newSubitem_avi_output)
+                Dim newSubitem_size As New ListViewItem.ListViewSubItem
+                newSubitem_size.Text = m_size
+                MyItem.SubItems.Add(newSubitem_size)
 
                 Dim newSubitem_log As New ListViewItem.ListViewSubItem
                 newSubitem_log.Text = String.Empty
@@ -180,7 +179,7 @@ Public Class Adder
 
 
                 'aggiunga le barre 
-                MainForm.ListView_AddProgressBar(MainForm.lsv_files, MainForm.lsv_files.Items.Count - 1, 6, MyPb)
+                MainForm.ListView_AddProgressBar(MainForm.lsv_files, MainForm.lsv_files.Items.Count - 1, 6, m_subtitles)
 
                 Application.DoEvents()
 
@@ -241,12 +240,12 @@ Public Class Adder
 
                 Dim buffer As String = String.Empty
 
-                v_buff_size = myFile.Get(StreamKind.General, 0, StringTable.jy(880249612), InfoFlags.Text, InfoFlags.Name)
+                m_duration = myFile.Get(StreamKind.General, 0, StringTable.jy(880249612), InfoFlags.Text, InfoFlags.Name)
 
                 ' Val reads the leading number, so "90500" gives 90.5, which CLng rounds to 90
                 ' (banker's rounding). Text that is not numeric gives 0.
-                Dim duration As Long = CLng(Val(v_buff_size) / 1000)
-                v_buff_size = Formatter.FormatTime(duration)
+                Dim duration As Long = CLng(Val(m_duration) / 1000)
+                m_duration = Formatter.FormatTime(duration)
 
                 'lunghezza del filmato e dimensioni default (usare le MediaInfo)
                 m_size = String.Empty
@@ -297,11 +296,11 @@ Public Class Adder
 
                 'Subtitles
                 buffer = myFile.Get(StreamKind.General, 0, StringTable.jy(880249846), InfoFlags.Text, InfoFlags.Name)
-                ' Any non-empty text counts as subtitles; MyPb is passed on with the row's bar.
+                ' Any non-empty text counts as subtitles; m_subtitles is passed on with the row's bar.
                 If buffer.Length > 0 Then
-                    MyPb = True
+                    m_subtitles = True
                 Else
-                    MyPb = False
+                    m_subtitles = False
                 End If
 
                 myFile.Close()
