@@ -33,7 +33,7 @@ Friend NotInheritable Class Formatter
     ''' The folder a converted file is written to: beside its source with SameFolder, else the
     ''' chosen output folder.
     ''' </summary>
-    Friend Shared Function moveString(ByVal source As String) As String
+    Friend Shared Function OutputFolderFor(ByVal source As String) As String
         If Not AppState.SameFolder Then Return AppState.OutputFolder
         Dim folder As String = IO.Path.GetDirectoryName(source)
         NormalizePath(folder)

@@ -8,7 +8,7 @@ Partial Public Class MainForm
 
     ''' <summary>
     ''' Draws one row of cbb_profile. The row index selects three things that must stay in step: the
-    ''' text in _fileTable, the icon in img_main, and the settings section and EncodingProfile
+    ''' text in _profileNames, the icon in img_main, and the settings section and EncodingProfile
     ''' defaults method in the Select below. Rows 0 to 14 get a video and audio summary, and rows 15
     ''' and 16 an audio-only one. Any higher index reads no settings and leaves the summary Nothing.
     ''' </summary>
@@ -17,12 +17,12 @@ Partial Public Class MainForm
         Try
 
             ' Windows Forms can raise DrawItem with Index -1, for example to paint focus on an
-            ' empty list. Leaving here keeps -1 from reaching _fileTable and img_main.
+            ' empty list. Leaving here keeps -1 from reaching _profileNames and img_main.
             If e.Index < 0 Then Exit Sub
-            ' _fileTable, img_main and the Case numbers are all indexed by e.Index. Reordering,
+            ' _profileNames, img_main and the Case numbers are all indexed by e.Index. Reordering,
             ' inserting or removing a profile means changing all three together, or rows show
             ' another profile's icon or summary.
-            Dim text As String = CStr(_fileTable(e.Index))
+            Dim text As String = CStr(_profileNames(e.Index))
             Dim g As Graphics = e.Graphics
             Dim selected As New SolidBrush(Color.Blue)
             Dim nonSelected As New SolidBrush(Color.White)

@@ -18,7 +18,7 @@ Partial Public Class MainForm
         Try
             ' Nothing compares as 0 here, so only a negative index returns early.
             If e.Index < Nothing Then Return
-            Dim text As String = _fileTable(e.Index)
+            Dim text As String = _profileNames(e.Index)
             Dim flatText As String = Join(Split(text, Environment.NewLine), Nothing)
             Dim icon As Image = Me.icons.Images(e.Index)
             ' The taller of the icon and the text sets the height, plus 5 percent. For example, an
@@ -68,39 +68,39 @@ Partial Public Class MainForm
         images.Add(SystemIcons.Application)
         ' Text key i belongs with image i, because OnMeasureItem reads both with the same index.
         ' Hashtable.Add throws on an existing key, so the table is filled only once.
-        _fileTable.Add(0, StringTable.GetString(880256408))
+        _profileNames.Add(0, StringTable.GetString(880256408))
         images.Add(SystemIcons.Asterisk)
-        _fileTable.Add(1, StringTable.GetString(880257676))
+        _profileNames.Add(1, StringTable.GetString(880257676))
         images.Add(SystemIcons.Error)
-        _fileTable.Add(2, StringTable.GetString(880257686))
+        _profileNames.Add(2, StringTable.GetString(880257686))
         images.Add(SystemIcons.Exclamation)
-        _fileTable.Add(3, StringTable.GetString(880257766))
+        _profileNames.Add(3, StringTable.GetString(880257766))
         images.Add(SystemIcons.Hand)
-        _fileTable.Add(4, StringTable.GetString(880256482))
+        _profileNames.Add(4, StringTable.GetString(880256482))
         images.Add(SystemIcons.Information)
-        _fileTable.Add(5, StringTable.GetString(880253528))
+        _profileNames.Add(5, StringTable.GetString(880253528))
         images.Add(SystemIcons.Information)
-        _fileTable.Add(6, StringTable.GetString(880251377))
+        _profileNames.Add(6, StringTable.GetString(880251377))
         images.Add(SystemIcons.Information)
-        _fileTable.Add(7, StringTable.GetString(880252521))
+        _profileNames.Add(7, StringTable.GetString(880252521))
         images.Add(SystemIcons.Information)
-        _fileTable.Add(8, StringTable.GetString(880257754))
+        _profileNames.Add(8, StringTable.GetString(880257754))
         images.Add(SystemIcons.Information)
-        _fileTable.Add(9, StringTable.GetString(880256492))
+        _profileNames.Add(9, StringTable.GetString(880256492))
         images.Add(SystemIcons.Information)
-        _fileTable.Add(10, StringTable.GetString(880256504))
+        _profileNames.Add(10, StringTable.GetString(880256504))
         images.Add(SystemIcons.Information)
-        _fileTable.Add(11, StringTable.GetString(880256452))
+        _profileNames.Add(11, StringTable.GetString(880256452))
         images.Add(SystemIcons.Information)
-        _fileTable.Add(12, StringTable.GetString(880256468))
+        _profileNames.Add(12, StringTable.GetString(880256468))
         images.Add(SystemIcons.Information)
-        _fileTable.Add(13, StringTable.GetString(880256478))
+        _profileNames.Add(13, StringTable.GetString(880256478))
         images.Add(SystemIcons.Information)
-        _fileTable.Add(14, StringTable.GetString(880256040))
+        _profileNames.Add(14, StringTable.GetString(880256040))
         images.Add(SystemIcons.Information)
-        _fileTable.Add(15, StringTable.GetString(880256050))
+        _profileNames.Add(15, StringTable.GetString(880256050))
         images.Add(SystemIcons.Information)
-        _fileTable.Add(16, StringTable.GetString(880256001))
+        _profileNames.Add(16, StringTable.GetString(880256001))
         images.Add(SystemIcons.Information)
         images = Nothing
         ' At most six entries show before the list scrolls.
@@ -109,9 +109,9 @@ Partial Public Class MainForm
         caracteristicas.Text = String.Empty
         ' The bound 16 must match the last key added above.
         For index As Integer = 0 To 16
-            ' Line breaks are removed for the list entry, while _fileTable keeps the multi-line
+            ' Line breaks are removed for the list entry, while _profileNames keeps the multi-line
             ' text for measuring.
-            Dim itemText As String = Join(Split(_fileTable(index), Environment.NewLine), Nothing)
+            Dim itemText As String = Join(Split(_profileNames(index), Environment.NewLine), Nothing)
             caracteristicas.Items.Add(itemText)
         Next index
         ' FileQueue.formatIndex must lie between 0 and 16, or setting SelectedIndex throws.
@@ -480,9 +480,9 @@ Partial Public Class MainForm
         FileQueue.SourceChannels = CType(Me.lista.Items.Item(_currentIndex).SubItems.Item(4).Tag, Long)
 
         _converter.SourceFile = elTexto
-        ' The output name is built from Formatter.moveString of the source path, the base name and
-        ' the extension of EncodingProfile as it stands when the row starts.
-        Dim nombre As String = Formatter.moveString(elTexto) + Path.GetFileNameWithoutExtension(elTexto) + EncodingProfile.extension()
+        ' The output name is built from Formatter.OutputFolderFor of the source path, the base
+        ' name and the extension of EncodingProfile as it stands when the row starts.
+        Dim nombre As String = Formatter.OutputFolderFor(elTexto) + Path.GetFileNameWithoutExtension(elTexto) + EncodingProfile.extension()
         _converter.OutputFile = nombre
         _converter.Start()
     End Sub

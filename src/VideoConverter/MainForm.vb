@@ -189,7 +189,7 @@ Partial Public Class MainForm
   ''' not present returns Nothing instead of throwing, so callers must check for Nothing before
   ''' using the result.
   ''' </summary>
-  Private _fileTable As Hashtable = New Hashtable
+  Private _profileNames As Hashtable = New Hashtable
 
 #End Region
 
