@@ -218,12 +218,8 @@ Public Class Adder
 
             If userStop = True Then Exit For
 
-            videoFile = FileQueue.filesSelected(index).ToString  'SET MAIN LABEL VIDEOFILE PROPERTY 
+            videoFile = FileQueue.filesSelected(index)  'SET MAIN LABEL VIDEOFILE PROPERTY 
 
-
-            'SET SECOND LABEL WITH CURRENT INDEX ADDER AND TOTAL INDEX 
-
-            Dim i_index As Integer = index + 1
 
             'CALLA FUNZIOZIONE SETPROGRESS
             SetProgress()

@@ -6,7 +6,7 @@ Namespace VideoConverter
 Friend NotInheritable Class FileQueue
     Friend Shared filesSelected As New List(Of String)
     Friend Shared formatIndex As Integer
-    Friend Shared videoPlayer As Object = New VideoShowerLib.Video
+    Friend Shared videoPlayer As VideoShowerLib.Ivideo = New VideoShowerLib.Video
     Friend Shared StartTime As Integer
     Friend Shared EndTime As Integer
     Friend Shared maxTime As Integer

@@ -60,10 +60,9 @@ Partial Public Class MainForm
         ' From here on, any runtime error is passed over and the next statement still runs, so one
         ' failing step does not stop the rest of the reset.
         On Error Resume Next
-        Dim startIndex As Integer = 0
         ' Each bar is disposed and its slot cleared before the array is replaced, so no bar
         ' control is left behind for a removed row. A slot that is already Nothing is skipped.
-        For index As Integer = startIndex To ItemProgressBars.Length - 1
+        For index As Integer = 0 To ItemProgressBars.Length - 1
             If ItemProgressBars(index) IsNot Nothing Then
                 ItemProgressBars(index).Dispose()
                 ItemProgressBars(index) = Nothing
@@ -78,8 +77,7 @@ Partial Public Class MainForm
         AppState.Video.blankScreen()
         lb_jobprogress.Text = ResourceStrings.Texts(18)
         lb_duration.Text = ResourceStrings.Texts(21) + StringTable.GetString(880257179)
-        Dim preview As System.Drawing.Bitmap = ImageResources.GetBitmap08()
-        tlp_target.BackgroundImage = preview
+        tlp_target.BackgroundImage = ImageResources.GetBitmap08()
         ' With no item, the slider gets a fixed span of 0 to 100. SeekSelectedItem passes the same
         ' three arguments as start, end and the value stored in the end column's Tag.
         _durationControl.normal_indicator(True)
@@ -887,12 +885,11 @@ Partial Public Class MainForm
     ''' </summary>
     Private Sub OnPollTimerTick(ByVal sender As Object, ByVal e As EventArgs) Handles tm_ShutDown.Tick
         Dim info As New AppState.ScrollInfo
-        Dim result As Integer
         ' GetScrollInfo requires cbSize to hold the structure's size, so it is taken from the
         ' marshalled size just before the call.
         info.cbSize = Marshal.SizeOf(info)
         info.fMask = 7
-        result = AppState.GetScrollInfo(FileListView.Handle, 1, info)
+        AppState.GetScrollInfo(FileListView.Handle, 1, info)
         ' In a single-line If, both statements after the colon belong to Then, so
         ' RepositionProgressBars runs only when the stored position is updated.
         If AppState.ScrollPosition <> info.nPos Then AppState.ScrollPosition = info.nPos : RepositionProgressBars()

@@ -416,22 +416,22 @@ Partial Public Class MainForm
     Private Sub OnPlayClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItem08.Click
         If _isConverting Then Return
         cierra_caseta()
-        CType(FileQueue.videoPlayer, VideoShowerLib.Ivideo).blankScreen()
+        FileQueue.videoPlayer.blankScreen()
         Try
             ' With nothing selected, Item(0) throws and the Catch resets the indicator to
             ' (Nothing, 100, 100).
             If Me.lista.SelectedItems.Item(0) IsNot Nothing Then
                 Me._durationControl.normal_indicator(True)
                 ' An open video is closed before the next one is opened.
-                If CType(FileQueue.videoPlayer, VideoShowerLib.Ivideo).isOpen = 1 Then
-                    CType(FileQueue.videoPlayer, VideoShowerLib.Ivideo).closeCurrentVideo()
+                If FileQueue.videoPlayer.isOpen = 1 Then
+                    FileQueue.videoPlayer.closeCurrentVideo()
                 End If
-                CType(FileQueue.videoPlayer, VideoShowerLib.Ivideo).openVideo(Me.lista.SelectedItems.Item(0).ToolTipText)
+                FileQueue.videoPlayer.openVideo(Me.lista.SelectedItems.Item(0).ToolTipText)
                 ' A start of 0 previews position 5 instead.
                 If Formatter.ParseTime(Me.lista.SelectedItems.Item(0).SubItems.Item(2).Text) = Nothing Then
-                    CType(FileQueue.videoPlayer, VideoShowerLib.Ivideo).showCurrentVideoAt(5)
+                    FileQueue.videoPlayer.showCurrentVideoAt(5)
                 Else
-                    CType(FileQueue.videoPlayer, VideoShowerLib.Ivideo).showCurrentVideoAt(Formatter.ParseTime(Me.lista.SelectedItems.Item(0).SubItems.Item(2).Text))
+                    FileQueue.videoPlayer.showCurrentVideoAt(Formatter.ParseTime(Me.lista.SelectedItems.Item(0).SubItems.Item(2).Text))
                 End If
                 Me._durationControl.normal_indicator(Formatter.ParseTime(Me.lista.SelectedItems.Item(0).SubItems.Item(2).Text), Formatter.ParseTime(Me.lista.SelectedItems.Item(0).SubItems.Item(3).Text), Formatter.ParseTime(CType(Me.lista.SelectedItems.Item(0).SubItems.Item(3).Tag, String)))
                 Me._durationControl.normal_indicator(False)
@@ -482,8 +482,7 @@ Partial Public Class MainForm
         _converter.SourceFile = elTexto
         ' The output name is built from Formatter.OutputFolderFor of the source path, the base
         ' name and the extension of EncodingProfile as it stands when the row starts.
-        Dim nombre As String = Formatter.OutputFolderFor(elTexto) + Path.GetFileNameWithoutExtension(elTexto) + EncodingProfile.extension()
-        _converter.OutputFile = nombre
+        _converter.OutputFile = Formatter.OutputFolderFor(elTexto) + Path.GetFileNameWithoutExtension(elTexto) + EncodingProfile.extension()
         _converter.Start()
     End Sub
 
@@ -511,8 +510,7 @@ Partial Public Class MainForm
         re.Width = img.Width / 100 * _converter.Percent
         re.Height = img.Height
         ' An alpha of 70 keeps the image visible under the fill.
-        Dim col As System.Drawing.Color = System.Drawing.Color.FromArgb(70, System.Drawing.Color.GreenYellow)
-        Dim sb As New System.Drawing.SolidBrush(col)
+        Dim sb As New System.Drawing.SolidBrush(System.Drawing.Color.FromArgb(70, System.Drawing.Color.GreenYellow))
         ch.FillRectangle(sb, re)
         sb.Dispose()
         ch.Dispose()
@@ -544,12 +542,11 @@ Partial Public Class MainForm
         Else
             Me.ItemProgressBars(_currentIndex + 1).BarColor(IdleColor)
         End If
-        CType(FileQueue.videoPlayer, VideoShowerLib.Ivideo).blankScreen()
+        FileQueue.videoPlayer.blankScreen()
         Me.labelEstado.Text = ResourceStrings.Texts(18)
         Me.labelTime.Text = ResourceStrings.Texts(21) & StringTable.GetString(880257179)
-        Dim img As Bitmap = ImageResources.GetBitmap08()
         Dim replaced As Image = Me.progreso.BackgroundImage
-        Me.progreso.BackgroundImage = img
+        Me.progreso.BackgroundImage = ImageResources.GetBitmap08()
         replaced.Dispose()
         Me._durationControl.Visible = True
         Application.DoEvents()
