@@ -4,7 +4,7 @@ Namespace VideoConverter
 ''' queue limit and the list's last scroll position.
 ''' </summary>
 Friend NotInheritable Class AppState
-    Friend Shared Video As VideoShowerLib.Ivideo = FileQueue.videoPlayer
+    Friend Shared Video As VideoShowerLib.Ivideo = New VideoShowerLib.Video
     Friend Shared InfoText As String = String.Empty
     Friend Shared SameFolder As Boolean
     Friend Shared OutputFolder As String = String.Empty

@@ -416,22 +416,22 @@ Partial Public Class MainForm
     Private Sub OnPlayClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItem08.Click
         If _isConverting Then Return
         cierra_caseta()
-        FileQueue.videoPlayer.blankScreen()
+        AppState.Video.blankScreen()
         Try
             ' With nothing selected, Item(0) throws and the Catch resets the indicator to
             ' (Nothing, 100, 100).
             If Me.lista.SelectedItems.Item(0) IsNot Nothing Then
                 Me._durationControl.normal_indicator(True)
                 ' An open video is closed before the next one is opened.
-                If FileQueue.videoPlayer.isOpen = 1 Then
-                    FileQueue.videoPlayer.closeCurrentVideo()
+                If AppState.Video.isOpen = 1 Then
+                    AppState.Video.closeCurrentVideo()
                 End If
-                FileQueue.videoPlayer.openVideo(Me.lista.SelectedItems.Item(0).ToolTipText)
+                AppState.Video.openVideo(Me.lista.SelectedItems.Item(0).ToolTipText)
                 ' A start of 0 previews position 5 instead.
                 If Formatter.ParseTime(Me.lista.SelectedItems.Item(0).SubItems.Item(2).Text) = Nothing Then
-                    FileQueue.videoPlayer.showCurrentVideoAt(5)
+                    AppState.Video.showCurrentVideoAt(5)
                 Else
-                    FileQueue.videoPlayer.showCurrentVideoAt(Formatter.ParseTime(Me.lista.SelectedItems.Item(0).SubItems.Item(2).Text))
+                    AppState.Video.showCurrentVideoAt(Formatter.ParseTime(Me.lista.SelectedItems.Item(0).SubItems.Item(2).Text))
                 End If
                 Me._durationControl.normal_indicator(Formatter.ParseTime(Me.lista.SelectedItems.Item(0).SubItems.Item(2).Text), Formatter.ParseTime(Me.lista.SelectedItems.Item(0).SubItems.Item(3).Text), Formatter.ParseTime(CType(Me.lista.SelectedItems.Item(0).SubItems.Item(3).Tag, String)))
                 Me._durationControl.normal_indicator(False)
@@ -542,7 +542,7 @@ Partial Public Class MainForm
         Else
             Me.ItemProgressBars(_currentIndex + 1).BarColor(IdleColor)
         End If
-        FileQueue.videoPlayer.blankScreen()
+        AppState.Video.blankScreen()
         Me.labelEstado.Text = ResourceStrings.Texts(18)
         Me.labelTime.Text = ResourceStrings.Texts(21) & StringTable.GetString(880257179)
         Dim replaced As Image = Me.progreso.BackgroundImage
